@@ -1,4 +1,4 @@
-Namespace DateText
+Namespace Global.DateText
     ''' <summary>
     ''' The program's date box: a date picker whose Text is always the date as yyyy-MM-dd, the form
     ''' the other forms write into SQL and compare as text.
