@@ -41,7 +41,9 @@ End Class
 ''' tests removed, and the windows of earlier tests closed.
 ''' </summary>
 Public Module Fresh
-    Public ReadOnly Db As New DB_Access
+    Public Function Db() As DB_Access
+        Return New DB_Access
+    End Function
 
     Public Sub Begin()
         For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
@@ -52,9 +54,13 @@ Public Module Fresh
         For Each name As String In {"account.mdb", "S.xy", "Text.xy"}
             IO.File.Delete(IO.Path.Combine(Application.StartupPath, name))
         Next
-        IO.File.WriteAllBytes(IO.Path.Combine(Application.StartupPath, "account.mdb"), New Byte() {})
-        Db.RunInsertOrDelete(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "account.sql")))
-        Db.CloseDataBase()
+        Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(Application.StartupPath, "account.mdb"))
+            conn.Open()
+            Using cmd As Mono.Data.Sqlite.SqliteCommand = conn.CreateCommand()
+                cmd.CommandText = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "account.sql"))
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
     End Sub
 
     ''' <summary>Logs on as demo through the logon window and opens the main window as Start.main does.</summary>
@@ -68,4 +74,15 @@ Public Module Fresh
         main.TimRegiste.Enabled = False
         Return main
     End Function
+End Module
+
+Public Module Ui
+    ''' <summary>Lets the windows' timers and events run for the given time.</summary>
+    Public Sub Pump(ByVal milliseconds As Integer)
+        Dim until As Date = Now.AddMilliseconds(milliseconds)
+        Do While Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
 End Module
