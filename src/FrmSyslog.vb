@@ -44,7 +44,7 @@ Public Class FrmSyslog
             Next
         End If
     End Sub
-    Private Sub dtdate_XY_ChangeSelectedValue()
+    Private Sub dtdate_XY_ChangeSelectedValue() Handles dtdate.XY_ChangeSelectedValue
         dtmain.Clear()
         ' With no user chosen, the day's entries for every user are shown.
         If cmbuser.SelectedItem Is Nothing Then

@@ -38,7 +38,7 @@ End Class
 
 ''' <summary>
 ''' A fresh account.mdb from account.sql beside the program, with the program's files of earlier
-''' tests removed, and the windows of earlier tests closed.
+''' tests removed and their windows closed; then the program's windows as Start.main opens them.
 ''' </summary>
 Public Module Fresh
     Public Function Db() As DB_Access
@@ -54,25 +54,39 @@ Public Module Fresh
         For Each name As String In {"account.mdb", "S.xy", "Text.xy"}
             IO.File.Delete(IO.Path.Combine(Application.StartupPath, name))
         Next
-        Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(Application.StartupPath, "account.mdb"))
+        Script(IO.Path.Combine(Application.StartupPath, "account.mdb"), IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "account.sql")))
+    End Sub
+
+    ''' <summary>Runs SQL on a database file, making the file when it is missing.</summary>
+    Public Sub Script(ByVal file As String, ByVal sql As String)
+        Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & file)
             conn.Open()
             Using cmd As Mono.Data.Sqlite.SqliteCommand = conn.CreateCommand()
-                cmd.CommandText = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "account.sql"))
+                cmd.CommandText = sql
                 cmd.ExecuteNonQuery()
             End Using
         End Using
     End Sub
 
-    ''' <summary>Logs on as demo through the logon window and opens the main window as Start.main does.</summary>
-    Public Function MainWindow() As MainForm
+    Public Function Rows(ByVal sql As String) As DataRowCollection
+        Return Db.RunSelect(sql, "t").Rows
+    End Function
+
+    ''' <summary>Logs on through the logon window and opens the main window as Start.main does.</summary>
+    Public Function MainWindow(Optional ByVal user As String = "demo") As MainForm
         Dim logon As Logon = Logon.Instance
         logon.Show()
-        logon.txtusername.Text = "demo"
+        logon.txtusername.Text = user
         logon.cmdok.PerformClick()
         Dim main As MainForm = MainForm.Instanse
         main.Show()
         main.TimRegiste.Enabled = False
         Return main
+    End Function
+
+    ''' <summary>The window of the given type that the main window opened from a menu.</summary>
+    Public Function Opened(Of T As Form)(ByVal main As MainForm) As T
+        Return main.OwnedForms.OfType(Of T)().Single()
     End Function
 End Module
 
@@ -85,4 +99,46 @@ Public Module Ui
             Threading.Thread.Sleep(20)
         Loop
     End Sub
+
+    ''' <summary>Raises a control's event through its protected On... method, as a key or a popup does.</summary>
+    Public Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
+    End Sub
+
+    Public Sub Pick(ByVal list As ListView, ByVal index As Integer)
+        list.Items(index).Selected = True
+    End Sub
 End Module
+
+''' <summary>
+''' Acts in a modal window of type T that an action opens, then closes it so the action returns. An
+''' assertion that fails inside is thrown again once the action has returned.
+''' </summary>
+Public Class Within(Of T As Form)
+    Private _act As Action(Of T)
+    Private _error As Exception
+    Private WithEvents _timer As New Timer With {.Interval = 50}
+
+    Public Shared Sub Run(ByVal open As Action, ByVal act As Action(Of T))
+        Dim w As New Within(Of T) With {._act = act}
+        w._timer.Start()
+        Try
+            open()
+        Finally
+            w._timer.Dispose()
+        End Try
+        If w._error IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(w._error).Throw()
+    End Sub
+
+    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _timer.Tick
+        Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+        If f Is Nothing Then Return
+        _timer.Stop()
+        Try
+            _act(f)
+        Catch ex As Exception
+            _error = ex
+        End Try
+        f.Close()
+    End Sub
+End Class
