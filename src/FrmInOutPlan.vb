@@ -90,16 +90,19 @@ Public Class FrmInOutPlan
     Friend Sub AddPlan()
         Me.Hide()
         If PlanType = "in" Then
-            ' The add form is kept and reused, and only rebuilt once it has been disposed.
+            ' A dialog closed after ShowDialog is hidden, not disposed, so it is disposed here and
+            ' the next plan is rebuilt with the next number.
             If _indetails Is Nothing OrElse _indetails.IsDisposed = True Then
                 _indetails = New FrmInOutPlan_Details("in", MaxNO, "add")
             End If
             _indetails.ShowDialog()
+            _indetails.Dispose()
         ElseIf PlanType = "out" Then
             If _outdetails Is Nothing OrElse _outdetails.IsDisposed = True Then
                 _outdetails = New FrmInOutPlan_Details("out", MaxNO, "add")
             End If
             _outdetails.ShowDialog()
+            _outdetails.Dispose()
         End If
         ' The list is reloaded after the dialog closes so added or changed plans and the next
         ' number appear.
