@@ -84,9 +84,9 @@ Public Module Fresh
         Return main
     End Function
 
-    ''' <summary>The window of the given type that the main window opened from a menu.</summary>
+    ''' <summary>The window of the given type that the main window opened last from a menu.</summary>
     Public Function Opened(Of T As Form)(ByVal main As MainForm) As T
-        Return main.OwnedForms.OfType(Of T)().Single()
+        Return main.OwnedForms.OfType(Of T)().Last()
     End Function
 End Module
 
