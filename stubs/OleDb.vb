@@ -1,7 +1,9 @@
 ' Stand-in for System.Data.OleDb with the Jet 4.0 provider, which Mono does not implement. It hands
 ' the work on to SQLite through Mono.Data.Sqlite: the connection opens the file that "Data Source"
 ' names, and each command is taken as Jet takes it ("delete * from t", "update t set t.col=…", and
-' "?" or "@name" placeholders bound by position).
+' "?" or "@name" placeholders bound by position). A connection with "Extended Properties=Excel 8.0"
+' opens the workbook that Data Source names instead; its adapter fills a table from the sheet named
+' in "[sheet$]", with the header row as column names, read through ExcelDataReader.
 Namespace Global.System.Data.OleDb
 
     Public Enum OleDbType
@@ -12,6 +14,7 @@ Namespace Global.System.Data.OleDb
         Implements IDisposable
 
         Friend Inner As Mono.Data.Sqlite.SqliteConnection
+        Friend Workbook As String
         Public Property ConnectionString As String
 
         Public Sub New()
@@ -23,6 +26,7 @@ Namespace Global.System.Data.OleDb
 
         Public ReadOnly Property State As ConnectionState
             Get
+                If Workbook IsNot Nothing Then Return ConnectionState.Open
                 If Inner Is Nothing Then Return ConnectionState.Closed
                 Return Inner.State
             End Get
@@ -30,11 +34,16 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Open()
             Dim source As String = Text.RegularExpressions.Regex.Match(ConnectionString, "Data Source=([^;]*)", Text.RegularExpressions.RegexOptions.IgnoreCase).Groups(1).Value.Trim
+            If ConnectionString.IndexOf("Excel", StringComparison.OrdinalIgnoreCase) >= 0 Then
+                Workbook = source
+                Return
+            End If
             Inner = New Mono.Data.Sqlite.SqliteConnection("Data Source=" & source.Replace("\", "/") & ";FailIfMissing=True")
             Inner.Open()
         End Sub
 
         Public Sub Close()
+            Workbook = Nothing
             If Inner IsNot Nothing Then Inner.Close()
         End Sub
 
@@ -169,6 +178,7 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Function Fill(ByVal table As DataTable) As Integer
+            If _command.Connection.Workbook IsNot Nothing Then Return FillFromSheet(table)
             Dim opened As Boolean = _command.Connection.State = ConnectionState.Closed
             If opened Then _command.Connection.Open()
             Try
@@ -178,6 +188,31 @@ Namespace Global.System.Data.OleDb
             Finally
                 If opened Then _command.Connection.Close()
             End Try
+        End Function
+
+        Private Function FillFromSheet(ByVal table As DataTable) As Integer
+            Dim sheet As String = Text.RegularExpressions.Regex.Match(_command.CommandText, "\[(.+?)\$\]").Groups(1).Value
+            Using stream As IO.Stream = IO.File.OpenRead(_command.Connection.Workbook), reader As ExcelDataReader.IExcelDataReader = ExcelDataReader.ExcelReaderFactory.CreateBinaryReader(stream)
+                Do Until String.Equals(reader.Name, sheet, StringComparison.OrdinalIgnoreCase)
+                    If Not reader.NextResult() Then Throw New InvalidOperationException("'" & sheet & "$' is not a sheet of the workbook.")
+                Loop
+                If Not reader.Read() Then Return 0
+                Dim names(reader.FieldCount - 1) As String
+                For i As Integer = 0 To names.Length - 1
+                    names(i) = Convert.ToString(reader.GetValue(i))
+                    If Not table.Columns.Contains(names(i)) Then table.Columns.Add(names(i), GetType(Object))
+                Next
+                Dim count As Integer = 0
+                Do While reader.Read()
+                    Dim row As DataRow = table.NewRow()
+                    For i As Integer = 0 To names.Length - 1
+                        row(names(i)) = If(reader.GetValue(i), DBNull.Value)
+                    Next
+                    table.Rows.Add(row)
+                    count += 1
+                Loop
+                Return count
+            End Using
         End Function
     End Class
 

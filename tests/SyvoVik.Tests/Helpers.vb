@@ -108,19 +108,27 @@ Public Module Ui
     Public Sub Pick(ByVal list As ListView, ByVal index As Integer)
         list.Items(index).Selected = True
     End Sub
+
+    ''' <summary>Types a path into Mono's open-file dialog while it shows, and presses its Open button.</summary>
+    Public Sub ChooseFile(ByVal dialog As FileDialog, ByVal path As String)
+        Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = path
+        CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
+    End Sub
 End Module
 
 ''' <summary>
-''' Acts in a modal window of type T that an action opens, then closes it so the action returns. An
+''' Acts in the modal window of type T that an action opens, then closes it so the action returns. An
 ''' assertion that fails inside is thrown again once the action has returned.
 ''' </summary>
 Public Class Within(Of T As Form)
     Private _act As Action(Of T)
+    Private _before As List(Of Form)
     Private _error As Exception
     Private WithEvents _timer As New Timer With {.Interval = 50}
 
     Public Shared Sub Run(ByVal open As Action, ByVal act As Action(Of T))
-        Dim w As New Within(Of T) With {._act = act}
+        Dim w As New Within(Of T) With {._act = act, ._before = Application.OpenForms.Cast(Of Form).ToList()}
         w._timer.Start()
         Try
             open()
@@ -131,7 +139,7 @@ Public Class Within(Of T As Form)
     End Sub
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _timer.Tick
-        Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+        Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso Not _before.Contains(x))
         If f Is Nothing Then Return
         _timer.Stop()
         Try
