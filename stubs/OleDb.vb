@@ -34,7 +34,7 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Open()
             Dim source As String = Text.RegularExpressions.Regex.Match(ConnectionString, "Data Source=([^;]*)", Text.RegularExpressions.RegexOptions.IgnoreCase).Groups(1).Value.Trim
-            If ConnectionString.IndexOf("Excel", StringComparison.OrdinalIgnoreCase) >= 0 Then
+            If ConnectionString.IndexOf("Extended Properties=Excel", StringComparison.OrdinalIgnoreCase) >= 0 Then
                 Workbook = source
                 Return
             End If
@@ -148,9 +148,9 @@ Namespace Global.System.Data.OleDb
             For i As Integer = 0 To parts.Length - 1 Step 2
                 If table <> "" Then parts(i) = Text.RegularExpressions.Regex.Replace(parts(i), "\b" & table & "\.", "", Text.RegularExpressions.RegexOptions.IgnoreCase)
                 parts(i) = Text.RegularExpressions.Regex.Replace(parts(i), "\?|@\w+", Function(m)
-                                                                                           n += 1
-                                                                                           Return "@p" & n
-                                                                                       End Function)
+                    n += 1
+                    Return "@p" & n
+                End Function)
             Next
             Dim cmd As New Mono.Data.Sqlite.SqliteCommand(String.Join("'", parts), Connection.Inner)
             If Transaction IsNot Nothing Then cmd.Transaction = Transaction.Inner
