@@ -9,6 +9,8 @@ Public Class ReportTests
 
     Private Shared Function Import(ByVal f As FrmExcelInPort, ByVal ParamArray answers() As MsgBoxResult) As List(Of String)
         Dim file As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "import.xls")
+        ' Mono's file dialog falls back to the Desktop folder when the folder it last used is gone.
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
         Return MsgBoxes.Answer(Sub() Within(Of Form).Run(Sub() f.cmdstart.PerformClick(), Sub(d) Ui.ChooseFile(f.OFD, file)), answers)
     End Function
 
