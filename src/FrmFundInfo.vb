@@ -196,10 +196,10 @@ Public Class FrmFundInfo
     End Sub
 
     ''' <summary>
-    ''' Clicking the list closes an open share-count panel.
+    ''' A left click on the list closes an open share-count panel; a right-click leaves it open.
     ''' </summary>
-    Private Sub lvw1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvw1.Click
-        If pan1.Visible = True Then
+    Private Sub lvw1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lvw1.MouseClick
+        If pan1.Visible = True AndAlso e.Button = MouseButtons.Left Then
             pan1.Visible = False
         End If
     End Sub

@@ -109,6 +109,22 @@ Public Module Ui
         list.Items(index).Selected = True
     End Sub
 
+    ''' <summary>
+    ''' Clicks a row as Mono raises it: the button goes down on the list's item area, for a right-click the
+    ''' context menu pops up and the item is chosen, then the button comes up.
+    ''' </summary>
+    Public Sub ClickRow(ByVal list As ListView, ByVal index As Integer, ByVal button As MouseButtons, Optional ByVal item As MenuItem = Nothing)
+        Dim area As Control = GetType(ListView).GetField("item_control", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(list)
+        Dim at As Point = area.PointToClient(list.PointToScreen(list.Items(index).Bounds.Location + New Size(2, 2)))
+        Raise(area, "OnMouseDown", New MouseEventArgs(button, 1, at.X, at.Y, 0))
+        If item IsNot Nothing Then
+            Raise(list.ContextMenu, "OnPopup", EventArgs.Empty)
+            item.PerformClick()
+        End If
+        Raise(area, "OnMouseUp", New MouseEventArgs(button, 1, at.X, at.Y, 0))
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Types a path into Mono's open-file dialog while it shows, and presses its Open button.</summary>
     Public Sub ChooseFile(ByVal dialog As FileDialog, ByVal path As String)
         Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance

@@ -102,14 +102,17 @@ Public Class SystemTests
         f.txtdm.Text = "F1"
         f.txtname.Text = "again"
         Assert.Equal({"该代码已存在，请重新输入！"}, MsgBoxes.Answer(Sub() f.cmdok.PerformClick()))
-        Ui.Pick(f.lvw1, 0)
-        Ui.Raise(f.cm1, "OnPopup", EventArgs.Empty)
-        Assert.True(f.MenuFen.Visible)
-        f.MenuFen.PerformClick()
+        Ui.ClickRow(f.lvw1, 0, MouseButtons.Right, f.MenuFen)
+        Assert.True(f.pan1.Visible)
+        Assert.True(f.txtfen.Focused)
+        Assert.Equal({"请输入对应项的份额！"}, MsgBoxes.Answer(Sub() Ui.Raise(f.txtfen, "OnKeyDown", New KeyEventArgs(Keys.Enter))))
+        Ui.ClickRow(f.lvw1, 0, MouseButtons.Left)
+        Assert.False(f.pan1.Visible)
+        Ui.ClickRow(f.lvw1, 0, MouseButtons.Right, f.MenuFen)
         f.txtfen.Text = "800"
         Ui.Raise(f.txtfen, "OnKeyDown", New KeyEventArgs(Keys.Escape))
         Assert.False(f.pan1.Visible)
-        f.MenuFen.PerformClick()
+        Ui.ClickRow(f.lvw1, 0, MouseButtons.Right, f.MenuFen)
         Assert.Equal({"您真的要将选中项的份额修改为: 800 吗？"}, MsgBoxes.Answer(Sub() Ui.Raise(f.txtfen, "OnKeyDown", New KeyEventArgs(Keys.Enter)), MsgBoxResult.Yes))
         Ui.Pick(f.lvw1, 0)
         Ui.Raise(f.cm1, "OnPopup", EventArgs.Empty)
