@@ -93,7 +93,7 @@ Public Class FrmInOut_Any
                         ' The months column holds yyyyMM as a number, e.g. 2024 gives 202401 + 3 =
                         ' 202404 for April.
                         Me.DVmain.RowFilter = "months=" & Val(Today.Year & "01") + i
-                        Dim sum As Integer = 0
+                        Dim sum As Decimal = 0
                         If Me.DVmain.Count > 0 Then
                             For Each drtmp As DataRowView In DVmain
                                 sum += drtmp("moneys")
@@ -105,7 +105,7 @@ Public Class FrmInOut_Any
                 Else
                     For i As Short = 0 To 11 Step 1
                         Me.DVmain.RowFilter = "months=" & Val(Today.Year & "01") + i & " and items='" & cmbitem.SelectedItem & "'"
-                        Dim sum As Integer = 0
+                        Dim sum As Decimal = 0
                         If Me.DVmain.Count > 0 Then
                             For Each drtmp As DataRowView In DVmain
                                 sum += drtmp("moneys")
@@ -135,7 +135,7 @@ Public Class FrmInOut_Any
                         ' Dates are matched as text, so stored dates must use the yyyy-MM-dd form
                         ' to be counted.
                         Me.DVmain.RowFilter = "dates='" & Format(CDate(dtfrom.Value).AddDays(i), "yyyy-MM-dd") & "'"
-                        Dim sum As Integer = 0
+                        Dim sum As Decimal = 0
                         If Me.DVmain.Count > 0 Then
                             For Each drtmp As DataRowView In DVmain
                                 sum += drtmp("moneys")
@@ -149,7 +149,7 @@ Public Class FrmInOut_Any
 
                     For i As Short = 0 To dyear Step 1
                         Me.DVmain.RowFilter = "dates='" & Format(CDate(dtfrom.Value).AddDays(i), "yyyy-MM-dd") & "' and itemname='" & cmbitem.SelectedItem & "'"
-                        Dim sum As Integer = 0
+                        Dim sum As Decimal = 0
                         If Me.DVmain.Count > 0 Then
                             For Each drtmp As DataRowView In DVmain
                                 sum += drtmp("moneys")

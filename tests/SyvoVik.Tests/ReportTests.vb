@@ -61,24 +61,24 @@ Public Class ReportTests
 
     <Fact> Public Sub AnalysisChartsDailyAndMonthlySums()
         Dim first As Date = Today.AddDays(-2)
-        Fresh.Db.RunInsertOrDelete("insert into inout_log (dates,operator,itemname,moneys,paytype,logtype,memos) values('" & Format(first, "yyyy-MM-dd") & "','demo','餐饮',10,'现金','支出',''),('" & Format(first, "yyyy-MM-dd") & "','demo','交通',5,'现金','支出',''),('" & Format(Today, "yyyy-MM-dd") & "','demo','餐饮',8,'现金','支出','')")
-        Fresh.Db.RunInsertOrDelete("insert into inoutcharge values(" & Today.Year & "02,40,'餐饮','支出'),(" & Today.Year & "02,2,'交通','支出'),(" & Today.Year & "05,9,'餐饮','支出')")
+        Fresh.Db.RunInsertOrDelete("insert into inout_log (dates,operator,itemname,moneys,paytype,logtype,memos) values('" & Format(first, "yyyy-MM-dd") & "','demo','餐饮',0.5,'现金','支出',''),('" & Format(first, "yyyy-MM-dd") & "','demo','交通',0.5,'现金','支出',''),('" & Format(Today, "yyyy-MM-dd") & "','demo','餐饮',56.5,'现金','支出','')")
+        Fresh.Db.RunInsertOrDelete("insert into inoutcharge values(" & Today.Year & "02,100.25,'餐饮','支出'),(" & Today.Year & "02,76.25,'交通','支出'),(" & Today.Year & "05,9.9,'餐饮','支出')")
         main.MenuItem8.PerformClick()
         Dim f As FrmInOut_Any = Fresh.Opened(Of FrmInOut_Any)(main)
         f.dtfrom.Value = first
         f.cmbstart.PerformClick()
         Dim data(,) As Object = f.Mschart.ChartData
-        Assert.Equal({Format(first, "M/d"), 15, 0, 8}, {data(0, 0), data(0, 1), data(1, 1), data(2, 1)})
+        Assert.Equal({Format(first, "M/d"), 1D, 0D, 56.5D}, {data(0, 0), data(0, 1), data(1, 1), data(2, 1)})
         f.cmbitem.SelectedItem = "餐饮"
         data = f.Mschart.ChartData
-        Assert.Equal({10, 8}, {data(0, 1), data(2, 1)})
+        Assert.Equal({0.5D, 56.5D}, {data(0, 1), data(2, 1)})
         f.dtfrom.Value = Today.AddDays(-60)
         Assert.Equal({"您选择的日期跨度太大，系统将自动设定为默认值！"}, MsgBoxes.Answer(Sub() f.cmbstart.PerformClick()))
         Assert.Equal(51, CType(f.Mschart.ChartData, Object(,)).GetLength(0))
         f.Rmonth.Checked = True
         f.cmbstart.PerformClick()
         data = f.Mschart.ChartData
-        Assert.Equal({"2 月份", 42, 0, 9}, {data(1, 0), data(1, 1), data(2, 1), data(4, 1)})
+        Assert.Equal({"2 月份", 176.5D, 0D, 9.9D}, {data(1, 0), data(1, 1), data(2, 1), data(4, 1)})
         f.cmbstyle.SelectedIndex = 1
         Assert.Equal(MSChart20Lib.VtChChartType.VtChChartType2dLine, f.Mschart.chartType)
     End Sub
