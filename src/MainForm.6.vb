@@ -428,6 +428,7 @@ Partial Public Class MainForm
     Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mregiste.Click
         Dim A As New FrmRegiste
         A.ShowDialog()
+        A.Dispose()
     End Sub
 
     Private Sub P1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P1.Click
@@ -525,6 +526,7 @@ Partial Public Class MainForm
         TimRegiste.Enabled = False
         Dim A As New FrmRegiste
         A.ShowDialog()
+        A.Dispose()
     End Sub
 
     Private Sub lnkGet_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkGet.LinkClicked

@@ -84,13 +84,22 @@ Public Class ReportTests
     End Sub
 
     <Fact> Public Sub RegistrationRefusesAWrongOrEmptyCode()
+        Dim dialog As FrmRegiste = Nothing
         Within(Of FrmRegiste).Run(Sub() Ui.Raise(main.TimRegiste, "OnTick", EventArgs.Empty),
             Sub(f)
+                dialog = f
                 f.txtno.Text = "12345"
                 Assert.Equal({"注册失败，请注册蛋蛋号后联系作者获取注册码！"}, MsgBoxes.Answer(Sub() f.cmdregiste.PerformClick()))
                 f.txtma.Text = "WRONG"
                 Assert.Equal({"注册失败，请注册蛋蛋号后联系作者获取注册码！"}, MsgBoxes.Answer(Sub() f.cmdregiste.PerformClick()))
             End Sub)
+        ' Mono's finalizer thread ends the program when it is left to dispose the closed dialog after
+        ' the dialog's fonts, which happens or not with the order it takes them in.
+        Assert.True(dialog.IsDisposed)
+        dialog = Nothing
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Ui.Pump(200)
         Assert.False(main.TimRegiste.Enabled)
         Assert.False(IO.File.Exists(IO.Path.Combine(Application.StartupPath, "S.xy")))
         Assert.EndsWith("未注册", main.Text)
