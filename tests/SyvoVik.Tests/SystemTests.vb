@@ -103,6 +103,7 @@ Public Class SystemTests
         f.txtname.Text = "again"
         Assert.Equal({"该代码已存在，请重新输入！"}, MsgBoxes.Answer(Sub() f.cmdok.PerformClick()))
         Ui.ClickRow(f.lvw1, 0, MouseButtons.Right, f.MenuFen)
+        Assert.True(f.MenuFen.Visible)
         Assert.True(f.pan1.Visible)
         Assert.True(f.txtfen.Focused)
         Assert.Equal({"请输入对应项的份额！"}, MsgBoxes.Answer(Sub() Ui.Raise(f.txtfen, "OnKeyDown", New KeyEventArgs(Keys.Enter))))
