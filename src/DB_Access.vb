@@ -76,11 +76,15 @@ Public Class DB_Access
 	''' uses to Delete , Insert
 	''' </summary>
 	''' <param name="StrSQL">Delete or Insert SQL</param>
-	Public Function RunInsertOrDelete(ByVal StrSQL As String) As Integer
+	''' <param name="Values">one value for each ? in the SQL, in order</param>
+	Public Function RunInsertOrDelete(ByVal StrSQL As String, ByVal ParamArray Values() As Object) As Integer
 		Dim OleDbCommand As New OleDbCommand
 		Dim Result As Integer
 		OleDbCommand.CommandText = StrSQL
 		OleDbCommand.Connection = OpenDataBase()
+		For Each Value As Object In Values
+			OleDbCommand.Parameters.AddWithValue("?", Value)
+		Next
 		Try
 			' The connection stays open after success. On error 0 is returned, which is the same
 			' result as no affected rows.

@@ -139,7 +139,7 @@ Partial Public Class FrmInOutLog
             paytype = "银行卡"
         End If
         If Opentype = "in" Then
-            mdb.RunInsertOrDelete("insert into inout_log (dates,operator,itemname,moneys,paytype,logtype,memos) values('" + Me.dtdate.Text + "','" & txtname.Text & "','" & SqlText(cmbitem.SelectedItem) & "'," & Val(txtmoney.Text) & ",'" & paytype & "','收入','" & SqlText(txtmemo.Text) & "')")
+            mdb.RunInsertOrDelete("insert into inout_log (dates,operator,itemname,moneys,paytype,logtype,memos) values('" + Me.dtdate.Text + "',?,'" & SqlText(cmbitem.SelectedItem) & "'," & Val(txtmoney.Text) & ",'" & paytype & "','收入','" & SqlText(txtmemo.Text) & "')", txtname.Text)
             If Me.Rcash.Checked = True Then
                 mdb.RunInsertOrDelete("update cashcharge set moneys=moneys+" & Val(txtmoney.Text))
                 ' Adds to this month's total for the category, or creates that total the first
@@ -162,7 +162,7 @@ Partial Public Class FrmInOutLog
                 End If
             End If
         ElseIf Opentype = "out" Then
-            mdb.RunInsertOrDelete("insert into inout_log (dates,operator,itemname,moneys,paytype,logtype,memos) values('" + Me.dtdate.Text + "','" & txtname.Text & "','" & SqlText(cmbitem.SelectedItem) & "'," & Val(txtmoney.Text) & ",'" & paytype & "','支出','" & SqlText(txtmemo.Text) & "')")
+            mdb.RunInsertOrDelete("insert into inout_log (dates,operator,itemname,moneys,paytype,logtype,memos) values('" + Me.dtdate.Text + "',?,'" & SqlText(cmbitem.SelectedItem) & "'," & Val(txtmoney.Text) & ",'" & paytype & "','支出','" & SqlText(txtmemo.Text) & "')", txtname.Text)
             If Me.Rcash.Checked = True Then
                 ' Spending lowers the cash balance, but the category total still goes up, since
                 ' totals are positive sums for income and spending alike.
