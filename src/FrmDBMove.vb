@@ -31,12 +31,12 @@ Public Class FrmDBMove
     End Function
 
     ''' <summary>
-    ''' Formats a value to sit unquoted in a VALUES list. Null or DBNull gives an empty string,
-    ''' which the caller still splices between commas.
+    ''' Formats a value to sit unquoted in a VALUES list. Null or DBNull gives Null, so the row is
+    ''' copied with that column empty.
     ''' </summary>
     Private Function SqlNumber(ByVal value As Object) As String
         If value Is Nothing OrElse value Is DBNull.Value Then
-            Return ""
+            Return "Null"
         End If
         If TypeOf value Is Boolean Then
             ' Boolean is written as True or False, which Jet SQL accepts as literals.
