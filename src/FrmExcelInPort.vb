@@ -38,12 +38,17 @@ Public Class FrmExcelInPort
                 If DTmain.Rows.Count > 0 Then
                     Dim myorow As DataRow
                     Dim IsRightDateTime As Boolean
-                    ' The trial run writes nothing and stops at the first item that does not exist
-                    ' under its entry type.
+                    ' The trial run writes nothing and stops at the first row whose date is not a
+                    ' date or whose item does not exist under its entry type.
                     For Each myorow In DTmain.Rows '模拟导入
 
                         halfcount = halfcount + 1
                         IsRightDateTime = IsDate(myorow("dates"))
+                        If Not IsRightDateTime Then
+                            MsgBox("[ " & myorow("dates") & " ] 不是正确的日期，请修改后再试！", 48)
+                            sta1.Panels(0).Text = "导入中止..."
+                            Exit Sub
+                        End If
                         DVitem.Sort = "names"
                         DVitem.RowFilter = "names='" & SqlStr(myorow("itemname")) & "' and belongtype='" & SqlStr(myorow("logtype")) & "'"
                         If DVitem.Count = 0 Then
@@ -71,7 +76,7 @@ Public Class FrmExcelInPort
                             If mdb.RunSelect("select * from inout_log where dates='" & Format(CDate(myorow("dates")), "yyyy-MM-dd") & "' and operator='" & SqlStr(Start.CuserName) & "' and itemname='" & SqlStr(myorow("itemname")) & "' and moneys=" & Val(myorow("moneys")) & " and paytype='" & SqlStr(myorow("paytype")) & "' and logtype='" & SqlStr(myorow("logtype")) & "'", "dttmp").Rows.Count = 0 Then
                                 mdb.RunInsertOrDelete("insert into inout_log (dates,operator,itemname,moneys,paytype,logtype,memos) values('" & Format(CDate(myorow("dates")), "yyyy-MM-dd") & "','" & SqlStr(Start.CuserName) & "','" & SqlStr(myorow("itemname")) & "'," & Val(myorow("moneys")) & ",'" & SqlStr(myorow("paytype")) & "','" & SqlStr(myorow("logtype")) & "','" & SqlStr(IIf(IsDBNull(myorow("memo")) = True, "", myorow("memo"))) & "')") '导入记录
                                 If mdb.RunSelect("select * from inoutcharge where months=" & caiwu_date & " and items='" & SqlStr(myorow("itemname").trim) & "' and types='" & SqlStr(myorow("logtype").trim) & "'", "dttmp").Rows.Count > 0 Then '收支统计表
-                                    mdb.RunInsertOrDelete("update inoutcharge set moneys=moneys+" & CStr(Val(myorow("moneys"))) & " where months=" & caiwu_date & " and types='" & SqlStr(myorow("logtype").trim) & "' and items='" & SqlStr(myorow("itemname")) & "'")
+                                    mdb.RunInsertOrDelete("update inoutcharge set moneys=moneys+" & CStr(Val(myorow("moneys"))) & " where months=" & caiwu_date & " and types='" & SqlStr(myorow("logtype").trim) & "' and items='" & SqlStr(myorow("itemname").trim) & "'")
                                 Else
                                     ' Values are positional: month, amount, item, entry type.
                                     mdb.RunInsertOrDelete("insert into inoutcharge values(" & caiwu_date & "," & CStr(Val(myorow("moneys"))) & ",'" & SqlStr(myorow("itemname").trim) & "','" & SqlStr(myorow("logtype").trim) & "')")
@@ -118,7 +123,7 @@ Public Class FrmExcelInPort
                 MsgBox(objex.Message)
                 Return False
             Finally
-                myconn.Close()
+                If Not (myconn Is Nothing) Then myconn.Close()
             End Try
         End If
     End Function

@@ -7,8 +7,8 @@ Public Class ReportTests
         main = Fresh.MainWindow()
     End Sub
 
-    Private Shared Function Import(ByVal f As FrmExcelInPort, ByVal ParamArray answers() As MsgBoxResult) As List(Of String)
-        Dim file As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "import.xls")
+    Private Shared Function Import(ByVal f As FrmExcelInPort, ByVal name As String, ByVal ParamArray answers() As MsgBoxResult) As List(Of String)
+        Dim file As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", name)
         ' Mono's file dialog falls back to the Desktop folder when the folder it last used is gone.
         IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
         Return MsgBoxes.Answer(Sub() Within(Of Form).Run(Sub() f.cmdstart.PerformClick(), Sub(d) Ui.ChooseFile(f.OFD, file)), answers)
@@ -18,17 +18,26 @@ Public Class ReportTests
         Fresh.Db.RunInsertOrDelete("delete from inout_item where names='餐饮'")
         Within(Of FrmExcelInPort).Run(Sub() main.MenuExcel.PerformClick(),
             Sub(f)
-                Assert.Equal({"[ 餐饮 ] 在系统收支项目列表中不存在，请修改后再试！"}, Import(f))
+                Assert.Equal({"[ 餐饮 ] 在系统收支项目列表中不存在，请修改后再试！"}, Import(f, "import.xls"))
                 Assert.Equal(0, Fresh.Rows("select * from inout_log").Count)
                 Fresh.Db.RunInsertOrDelete("insert into inout_item values('O01','餐饮','','支出','')")
-                Assert.Equal({"模拟导入成功，是否真实导入？"}, Import(f, MsgBoxResult.Yes))
-                Import(f, MsgBoxResult.Yes)
+                Assert.Equal({"模拟导入成功，是否真实导入？"}, Import(f, "import.xls", MsgBoxResult.Yes))
+                Import(f, "import.xls", MsgBoxResult.Yes)
                 Assert.Equal("全部导入完成！  共成功处理 3 条记录,其中重复记录： 3 条!", f.sta1.Panels(0).Text)
             End Sub)
         Dim log As DataRowCollection = Fresh.Rows("select * from inout_log order by dates")
         Assert.Equal({"2026-12-01", "demo", "工资", "5000", "现金", "收入", "十二月"}, {log(0)("dates"), log(0)("operator"), log(0)("itemname"), CStr(log(0)("moneys")), log(0)("paytype"), log(0)("logtype"), log(0)("memos")})
         Assert.Equal(3, log.Count)
         Assert.Equal({"工资 5000", "餐饮 50.5"}, Fresh.Rows("select * from inoutcharge where months=202612 order by types desc").Cast(Of DataRow).Select(Function(r) r("items") & " " & r("moneys")))
+        ' A row without a date stops the trial run before anything is written; an item written
+        ' with spaces after it still adds to its monthly total.
+        Within(Of FrmExcelInPort).Run(Sub() main.MenuExcel.PerformClick(),
+            Sub(f)
+                Assert.Equal({"[  ] 不是正确的日期，请修改后再试！"}, Import(f, "baddate.xls"))
+                Assert.Equal(3, Fresh.Rows("select * from inout_log").Count)
+                Import(f, "spaces.xls", MsgBoxResult.Yes)
+            End Sub)
+        Assert.Equal(5100D, Fresh.Rows("select * from inoutcharge where items='工资'")(0)("moneys"))
     End Sub
 
     <Fact> Public Sub ExcelTemplateIsOpenedOrSaidToBeMissing()
