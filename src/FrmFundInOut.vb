@@ -239,10 +239,13 @@ Public Class FrmFundInOut
                     End If
                 End If
 
-                ' There is no key column; the row is matched by code, name, unit value, total,
-                ' date and operator, so identical trades are all deleted together while their
-                ' balances are reversed only once.
-                mdb.RunInsertOrDelete("delete from fundlog where dm='" & SqlText(tmpdr("dm")) & "' and mc='" & SqlText(tmpdr("mc")) & "' and dwjz=" & tmpdr("dwjz") & " and zje=" & tmpdr("zje") & " and rq='" & SqlText(tmpdr("rq")) & "' and czy='" & SqlText(tmpdr("czy")) & "'")
+                ' There is no key column; the row is matched by all its columns, so identical
+                ' trades are all deleted together, and all but the one reversed above are written
+                ' back.
+                Dim li As Integer = mdb.RunInsertOrDelete("delete from fundlog where dm='" & SqlText(tmpdr("dm")) & "' and mc='" & SqlText(tmpdr("mc")) & "' and dwjz=" & tmpdr("dwjz") & " and zje=" & tmpdr("zje") & " and rq='" & SqlText(tmpdr("rq")) & "' and czy='" & SqlText(tmpdr("czy")) & "' and fe=? and czlx=? and zffs=? and bz=?", tmpdr("fe"), tmpdr("czlx"), tmpdr("zffs"), tmpdr("bz"))
+                For i As Integer = 2 To li
+                    mdb.RunInsertOrDelete("insert into fundlog values(?,?,?,?,?,?,?,?,?,?)", tmpdr.ItemArray)
+                Next
 
                 Getdate()
                 ShowText()
