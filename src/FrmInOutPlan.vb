@@ -42,9 +42,14 @@ Public Class FrmInOutPlan
             If dtmain.Rows.Count = 0 Then
                 MaxNO = "IP01"
             Else
-                ' Rows are sorted by bh descending, so the first row holds the highest number; its
-                ' two-letter prefix is dropped and the rest incremented, e.g. "IP07" gives "IP08".
-                MaxNO = "IP" & Format(Val(dtmain.Rows(0).Item("bh").substring(2)) + 1, "00")
+                ' The highest number follows the two-letter prefix and is incremented, e.g. "IP07"
+                ' gives "IP08"; it is looked for in every row, since as text "IP99" sorts above
+                ' "IP100".
+                Dim top As Integer = 0
+                For Each drRow As DataRow In dtmain.Rows
+                    top = Math.Max(top, Val(drRow.Item("bh").substring(2)))
+                Next
+                MaxNO = "IP" & Format(top + 1, "00")
             End If
         ElseIf PlanType = "out" Then
             Me.Text = "支出预算"
@@ -53,7 +58,11 @@ Public Class FrmInOutPlan
             If dtmain.Rows.Count = 0 Then
                 MaxNO = "OP01"
             Else
-                MaxNO = "OP" & Format(Val(dtmain.Rows(0).Item("bh").substring(2)) + 1, "00")
+                Dim top As Integer = 0
+                For Each drRow As DataRow In dtmain.Rows
+                    top = Math.Max(top, Val(drRow.Item("bh").substring(2)))
+                Next
+                MaxNO = "OP" & Format(top + 1, "00")
             End If
         End If
     End Sub

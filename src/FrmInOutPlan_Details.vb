@@ -16,7 +16,7 @@ Public Class FrmInOutPlan_Details
     Dim PlanType As String
     Dim OpenType As String
     Dim Pno As String
-    Dim Totalmoney As Single
+    Dim Totalmoney As Decimal
     Dim Inlist As New ArrayList
 
 #End Region
@@ -167,21 +167,36 @@ Public Class FrmInOutPlan_Details
             If Dtmain Is Nothing OrElse Dtmain.Rows.Count = 0 Then
                 MsgBox("预算内容为空，无法保存！", MsgBoxStyle.Exclamation)
             Else
+                Dim cn As New OleDb.OleDbConnection(mdb.ConnString)
+                cn.Open()
+                Dim cm As New OleDb.OleDbCommand
+                cm.Connection = cn
+                Dim tran As OleDb.OleDbTransaction = cn.BeginTransaction
+                cm.Transaction = tran
                 Try
                     ' Save replaces the header and all details for Pno, so the same path serves
-                    ' add and modify.
-                    mdb.RunInsertOrDelete("delete from  planmain where bh='" & SqlText(Pno) & "'")
-                    mdb.RunInsertOrDelete("delete from  plandetails where bh='" & SqlText(Pno) & "'")
+                    ' add and modify. It runs in one transaction, so a failed write leaves the
+                    ' saved plan as it was.
+                    cm.CommandText = "delete from  planmain where bh='" & SqlText(Pno) & "'"
+                    cm.ExecuteNonQuery()
+                    cm.CommandText = "delete from  plandetails where bh='" & SqlText(Pno) & "'"
+                    cm.ExecuteNonQuery()
                     ' Values are positional and must follow planmain's column order.
-                    mdb.RunInsertOrDelete("insert into planmain values('" & SqlText(Pno) & "','" & SqlText(txtname.Text.Trim) & "'," & Val(lbltotal.Text) & ",'" & SqlText(txtmemo.Text.Trim) & "','" & SqlText(PlanType) & "',0)")
+                    cm.CommandText = "insert into planmain values('" & SqlText(Pno) & "','" & SqlText(txtname.Text.Trim) & "'," & Val(lbltotal.Text) & ",'" & SqlText(txtmemo.Text.Trim) & "','" & SqlText(PlanType) & "',0)"
+                    cm.ExecuteNonQuery()
                     Dim dr As DataRow
                     For Each dr In Dtmain.Rows
                         ' planmoney goes in unquoted as a number.
-                        mdb.RunInsertOrDelete("insert into plandetails values('" & SqlText(Pno) & "','" & SqlText(dr("itembh")) & "','" & SqlText(dr("names")) & "'," & dr("planmoney") & ",'" & SqlText(dr("memo")) & "')")
+                        cm.CommandText = "insert into plandetails values('" & SqlText(Pno) & "','" & SqlText(dr("itembh")) & "','" & SqlText(dr("names")) & "'," & dr("planmoney") & ",'" & SqlText(dr("memo")) & "')"
+                        cm.ExecuteNonQuery()
                     Next
+                    tran.Commit()
                     MsgBox("保存成功！", MsgBoxStyle.Information)
                 Catch ex As Exception
+                    tran.Rollback()
                     MsgBox(ex.Message)
+                Finally
+                    cn.Close()
                 End Try
             End If
         End If

@@ -109,6 +109,8 @@ Partial Public Class FrmPubPlan
 
 	Private Sub cmbtype_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbtype.SelectedIndexChanged
 		Me.ChangeType()
+		Me.GetDatas()
+		Me.ShowText()
 	End Sub
 	''save update
 	Private Sub cmdok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdok.Click
