@@ -122,8 +122,9 @@ Public Class FrmLend
             ' The selected item's index is used as the DTmain row index. This works because
             ' ShowText adds one item per row in table order.
             Dim DRow As DataRow = DTmain.Rows(lvw1.SelectedItems(0).Index)
-            ' A loan can be marked settled (status=1) only when its moneys value is exactly 0.
-            If DRow("moneys") = 0 Then
+            ' A loan can be marked settled (status=1) only when what is still owed, its moneys
+            ' less what has been repaid, is exactly 0.
+            If DRow("moneys") - DRow("paiedmoneys") = 0 Then
                 Mdb.RunInsertOrDelete("update lend set status=1 where autoid=" & DTmain.Rows(lvw1.SelectedItems(0).Index)("autoid"))
                 Call Getdates(0)
                 Call ShowText()
@@ -146,22 +147,22 @@ Public Class FrmLend
                 Dim DRow As DataRow = DTmain.Rows(lvw1.SelectedItems(0).Index)  '获取选中行
                 Try
                     ' Deleting an open loan (status 0) first undoes its effect on the cash
-                    ' balance. Money borrowed in is subtracted back out and money lent out is
-                    ' added back, in the same transaction as the delete. If either step fails,
-                    ' both are rolled back.
+                    ' balance, which is what is still owed. Money borrowed in is subtracted back
+                    ' out and money lent out is added back, in the same transaction as the
+                    ' delete. If either step fails, both are rolled back.
                     If DRow("status") = 0 Then
                         If MsgBox("该笔借款还未还清，您真的要删除吗？" & vbCrLf & vbCrLf & "注意：如果继续，系统将修改现金金额!", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                             If DRow("signname") = "借进" Then
                                 '减回借进
                                 comm.CommandText = "update cashcharge set moneys=moneys-?"
                                 comm.Parameters.Clear()
-                                comm.Parameters.AddWithValue("moneys", DRow("moneys"))
+                                comm.Parameters.AddWithValue("moneys", DRow("moneys") - DRow("paiedmoneys"))
                                 comm.ExecuteNonQuery()
                             ElseIf DRow("signname") = "借出" Then
                                 '加回借出
                                 comm.CommandText = "update cashcharge set moneys=moneys+?"
                                 comm.Parameters.Clear()
-                                comm.Parameters.AddWithValue("moneys", DRow("moneys"))
+                                comm.Parameters.AddWithValue("moneys", DRow("moneys") - DRow("paiedmoneys"))
                                 comm.ExecuteNonQuery()
                             End If
                             comm.CommandText = "delete from lend where autoid=?"

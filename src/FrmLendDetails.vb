@@ -132,12 +132,14 @@ Public Class FrmLendDetails
                     '我们要记录的是：共借多少，还了多少，
                     '都是针对原始记录的，所以不能插入一个新的，而是要修改原记录
                     If cmbsign.Text = "借进" Then
-                        ' Repayment lowers the amount on the original record instead of adding a
-                        ' new one, so that record always shows what is still owed.
-                        cm.CommandText = "update lend set moneys=moneys-" & Val(txtpaiedmoney.Text) & ",memos=? where autoid=" & DR("autoid")
-                        ' Only the memo placeholder is left in this statement, so the earlier
-                        ' parameters are cleared and the single one bound here fills it.
+                        ' Repayment is added to what the original record has repaid instead of
+                        ' adding a new record, so that record shows both what was borrowed and
+                        ' what has been repaid; what is still owed is the difference.
+                        cm.CommandText = "update lend set paiedmoneys=paiedmoneys+?,memos=? where autoid=" & DR("autoid")
+                        ' Only the repaid and memo placeholders are left in this statement, so the
+                        ' earlier parameters are cleared and the two bound here fill them.
                         cm.Parameters.Clear()
+                        cm.Parameters.Add("@paiedmoneys", Val(txtpaiedmoney.Text))
                         cm.Parameters.Add("@memos", txtmemo.Text)
                         cm.ExecuteNonQuery()
                         ' Repaying money that was borrowed takes cash out, while a repayment on
@@ -145,8 +147,9 @@ Public Class FrmLendDetails
                         cm.CommandText = "update cashcharge set moneys=moneys-" & Val(txtpaiedmoney.Text)
                         cm.ExecuteNonQuery()
                     ElseIf cmbsign.Text = "借出" Then
-                        cm.CommandText = "update lend set moneys=moneys-" & Val(txtpaiedmoney.Text) & ",memos=? where autoid=" & DR("autoid")
+                        cm.CommandText = "update lend set paiedmoneys=paiedmoneys+?,memos=? where autoid=" & DR("autoid")
                         cm.Parameters.Clear()
+                        cm.Parameters.Add("@paiedmoneys", Val(txtpaiedmoney.Text))
                         cm.Parameters.Add("@memos", txtmemo.Text)
                         cm.ExecuteNonQuery()
                         cm.CommandText = "update cashcharge set moneys=moneys+" & Val(txtpaiedmoney.Text)
