@@ -24,10 +24,10 @@ Public Class FrmSyslog
         Next
         '填入数据
         dtmain.Clear()
-        ' Matches entries whose rq starts with the date text, using what the box holds before
-        ' today is set below; doubled quotes keep it inside the literal.
-        dtmain = mdb.RunSelect("select * from syslog where rq like '" & Replace(dtdate.Text, "'", "''") & "%'", "dttmp")
+        ' Matches entries whose rq starts with the date text, once the box holds today;
+        ' doubled quotes keep it inside the literal.
         dtdate.Value = Today()
+        dtmain = mdb.RunSelect("select * from syslog where rq like '" & Replace(dtdate.Text, "'", "''") & "%'", "dttmp")
         ShowText()
     End Sub
     Friend Sub ShowText()
