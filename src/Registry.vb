@@ -23,23 +23,25 @@ Public Class Registry_Operator
 		Dim _KeyRegistry As Microsoft.Win32.RegistryKey
 		Select Case _SubKey
 			Case KeyType.LocalMachine
-				_KeyRegistry = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(_SubString, True)
+				_KeyRegistry = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(_SubString)
 			Case KeyType.ClassesRoot
-				_KeyRegistry = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(_SubString, True)
+				_KeyRegistry = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(_SubString)
 			Case KeyType.CurrentUser
-				_KeyRegistry = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(_SubString, True)
+				_KeyRegistry = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(_SubString)
 			Case KeyType.Users
-				_KeyRegistry = Microsoft.Win32.Registry.Users.OpenSubKey(_SubString, True)
+				_KeyRegistry = Microsoft.Win32.Registry.Users.OpenSubKey(_SubString)
 			Case KeyType.CurrentConfig
-				_KeyRegistry = Microsoft.Win32.Registry.CurrentConfig.OpenSubKey(_SubString, True)
+				_KeyRegistry = Microsoft.Win32.Registry.CurrentConfig.OpenSubKey(_SubString)
 		End Select
 		If _KeyRegistry Is Nothing Then Return Nothing
 		Dim _Value As Object
 		' "nothing" marks a missing value, so a value stored as that exact text is also reported
-		' as Nothing.
+		' as Nothing. A value of another kind, such as a number, comes back as Convert.ToString
+		' gives it.
 		_Value = _KeyRegistry.GetValue(_Name, "nothing")
-		If _Value = "nothing" Then Return Nothing
-		Return CType(_Value, String)
+		_KeyRegistry.Close()
+		If "nothing".Equals(_Value) Then Return Nothing
+		Return Convert.ToString(_Value)
 	End Function
 
 	''' <summary>
@@ -138,8 +140,9 @@ Public Class Registry_Operator
 		If Not (Key Is Nothing) Then
 			_Value = Key.GetValue(_Name, "nothing")
 			' A missing value returns False instead of reaching DeleteValue.
-			If _Value = "nothing" Then Return False
+			If "nothing".Equals(_Value) Then Key.Close() : Return False
 			Key.DeleteValue(_Name)
+			Key.Close()
 			Return True
 		End If
 		Return False
