@@ -84,8 +84,9 @@ Partial Public Class FrmBankInOut
             MsgBox("请先选择一个银行帐户！", 48)
             Exit Sub
         End If
-        ' Val returns 0 for empty or non-numeric text, so both are rejected here.
-        If Val(txtmoney.Text) = 0 Then
+        ' Val returns 0 for empty or non-numeric text, so both are rejected here, as is a
+        ' negative amount, which would move the money the other way past the balance checks.
+        If Val(txtmoney.Text) <= 0 Then
             MsgBox("请输入要操作的金额！", 48)
             txtmoney.Focus()
             txtmoney.SelectAll()
@@ -123,7 +124,9 @@ Partial Public Class FrmBankInOut
     End Sub
 
     Private Sub MenuDEL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuDEL.Click
-        If lvw1.SelectedItems.Count = 0 Then Exit Sub
+        ' The form shares the list's menu, so its Del shortcut also comes while a text box has the
+        ' focus; an entry is deleted only while the list has it.
+        If lvw1.SelectedItems.Count = 0 OrElse Not lvw1.Focused Then Exit Sub
         Dim dr As DataRow
         ' Row lookup by list position relies on ShowText adding items in DT30day row order;
         ' sorting lvw1 would remove and reverse the wrong entry.
