@@ -84,9 +84,9 @@ Public Class FrmInOutCount
                     Me.lvw1.Items.Add(newitem)
                     ss = ss + drr("moneys")
                 Next
-                ' The subtotal covers only the rows the current filter lets through; "0.#" keeps
-                ' at most one decimal, so 12.30 shows as 12.3 and 12 as 12.
-                Me.sta1.Panels(0).Text = "共有记录数： " & Me.DVmain.Count & " 条   小计金额： " & Format(ss, "0.#") & " 元"
+                ' The subtotal covers only the rows the current filter lets through; "0.##" keeps
+                ' at most two decimals, so 12.30 shows as 12.3 and 12 as 12.
+                Me.sta1.Panels(0).Text = "共有记录数： " & Me.DVmain.Count & " 条   小计金额： " & Format(ss, "0.##") & " 元"
             Else
                 Me.sta1.Panels(0).Text = "没有任何记录！"
             End If
@@ -173,7 +173,7 @@ Public Class FrmInOutCount
         Else
             ' Matches on Tag, which holds only the item name; the node text also carries the bh
             ' prefix.
-            Me.DVmain.RowFilter = "itemname='" & e.Node.Tag & "'"
+            Me.DVmain.RowFilter = "itemname='" & Replace(e.Node.Tag, "'", "''") & "'"
         End If
 
         Me.ShowText()

@@ -56,7 +56,7 @@ Partial Public Class MainForm
         '清除 收入相关的控件
         Me.CleanInShow()
 
-        Dim AllInCount, SumInCount As Integer
+        Dim AllInCount, SumInCount As Decimal
         Dim i As Short
         ' With no category rows, the labels and status stay blank after the clear above.
         If Me.DTinname.Rows.Count > 0 Then
@@ -86,7 +86,7 @@ Partial Public Class MainForm
                         ' Actual amounts are matched by category name, while planned amounts are
                         ' matched by the "bh" code, so a renamed category loses its actual amount
                         ' but keeps its plan.
-                        Me.DVinreal.RowFilter = "items='" & dr("names") & "'"
+                        Me.DVinreal.RowFilter = "items='" & Replace(dr("names"), "'", "''") & "'"
                         If Me.DVinreal.Count > 0 Then
                             Me.Inreal(i).Text = Me.DVinreal(0)("moneys")
                         Else
@@ -105,7 +105,7 @@ Partial Public Class MainForm
                     End If
                 End If
                 If Not DVinreal Is Nothing Then
-                    Me.DVinreal.RowFilter = "items='" & dr("names") & "'"
+                    Me.DVinreal.RowFilter = "items='" & Replace(dr("names"), "'", "''") & "'"
                     If Me.DVinreal.Count > 0 Then
                         SumInCount = SumInCount + Me.DVinreal(0)("moneys")
                     End If
@@ -114,8 +114,7 @@ Partial Public Class MainForm
 
 
             '以下显示 状态信息
-            Dim InStatusCount As Integer
-            ' Totals are Integer, so each money value is rounded to a whole yuan as it is added.
+            Dim InStatusCount As Decimal
             ' For example, a plan of 5000 and an actual 4200 give 800, shown in red as 800 less
             ' income.
             InStatusCount = AllInCount - SumInCount
@@ -138,7 +137,7 @@ Partial Public Class MainForm
         '清除 支出相关的控件
         Me.CleanOutShow()
 
-        Dim AllOutCount, SumOutCount As Integer
+        Dim AllOutCount, SumOutCount As Decimal
         Dim i As Short
         If Me.DToutname.Rows.Count > 0 Then
             i = 0
@@ -158,7 +157,7 @@ Partial Public Class MainForm
                     End If
 
                     If Not DVoutreal Is Nothing Then
-                        Me.DVoutreal.RowFilter = "items='" & dr("names") & "'"
+                        Me.DVoutreal.RowFilter = "items='" & Replace(dr("names"), "'", "''") & "'"
                         If Me.DVoutreal.Count > 0 Then
                             Me.Outreal(i).Text = Me.DVoutreal(0)("moneys")
                         Else
@@ -177,7 +176,7 @@ Partial Public Class MainForm
                     End If
                 End If
                 If Not DVoutreal Is Nothing Then
-                    Me.DVoutreal.RowFilter = "items='" & dr("names") & "'"
+                    Me.DVoutreal.RowFilter = "items='" & Replace(dr("names"), "'", "''") & "'"
                     If Me.DVoutreal.Count > 0 Then
                         SumOutCount = SumOutCount + Me.DVoutreal(0)("moneys")
                     End If
@@ -185,7 +184,7 @@ Partial Public Class MainForm
             Next
 
             '以下显示 状态信息
-            Dim OutStatusCount As Integer
+            Dim OutStatusCount As Decimal
             ' For example, a plan of 3000 and an actual 3500 give -500, shown in red as 500
             ' overspent.
             OutStatusCount = AllOutCount - SumOutCount
