@@ -33,6 +33,11 @@ Public Class LedgerTests
         main.MenuBankIn.PerformClick()
         f = Fresh.Opened(Of FrmBankInOut)(main)
         Ui.Pick(f.lvw1, 0)
+        ' Del typed in the memo box reaches the form's menu too, and deletes nothing there.
+        f.txtmemo.Focus()
+        f.txtmemo.PreProcessMessage(Message.Create(f.txtmemo.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero))
+        Assert.Equal({20D, 1080D}, {Cash(), Bank("001")})
+        f.lvw1.Focus()
         f.MenuDEL.PerformClick()
         Assert.Equal({100D, 1000D}, {Cash(), Bank("001")})
     End Sub
@@ -43,12 +48,15 @@ Public Class LedgerTests
         f.cmbbank.SelectedIndex = 0
         f.txtmoney.Text = "2000"
         Assert.Equal({"该帐户的余额小于取款金额，该操作无法完成！"}, MsgBoxes.Answer(Sub() f.cmdok.PerformClick()))
+        f.txtmoney.Text = "-2000"
+        Assert.Equal({"请输入要操作的金额！"}, MsgBoxes.Answer(Sub() f.cmdok.PerformClick()))
         f.txtmoney.Text = "300"
         f.cmdok.PerformClick()
         Assert.Equal({400D, 700D}, {Cash(), Bank("001")})
         main.MenuBankOut.PerformClick()
         f = Fresh.Opened(Of FrmBankInOut)(main)
         Ui.Pick(f.lvw1, 0)
+        f.lvw1.Focus()
         f.MenuDEL.PerformClick()
         Assert.Equal({100D, 1000D}, {Cash(), Bank("001")})
     End Sub
@@ -102,6 +110,16 @@ Public Class LedgerTests
         sell.txttotal.Text = "70"
         sell.cmdok.PerformClick()
         Assert.Equal({20D, 60D}, {Cash(), CDec(Fresh.Rows("select * from fundinfo")(0)("fe"))})
+        ' Two sales alike, at the buy's own price and total: deleting one leaves the other and the buy.
+        sell.txtmoney.Text = "1.5"
+        sell.txtfe.Text = "10"
+        sell.txttotal.Text = "150"
+        sell.cmdok.PerformClick()
+        sell.cmdok.PerformClick()
+        Ui.Pick(sell.lvw1, 1)
+        MsgBoxes.Answer(Sub() sell.MenuDEL.PerformClick(), MsgBoxResult.Yes)
+        Assert.Equal({"买入 150", "卖出 70", "卖出 150"}, Fresh.Rows("select * from fundlog order by czlx, zje").Cast(Of DataRow).Select(Function(r) r("czlx") & " " & r("zje")))
+        Assert.Equal({170D, 50D}, {Cash(), CDec(Fresh.Rows("select * from fundinfo")(0)("fe"))})
     End Sub
 
     Private Shared Sub Lend(ByVal f As FrmLend, ByVal button As String, ByVal money As String)
@@ -139,7 +157,7 @@ Public Class LedgerTests
         Repay(f, 0, "2000")
         Repay(f, 1, "400")
         Assert.Equal(2500D, Cash())
-        Assert.Equal({3000D, 600D}, Fresh.Rows("select * from lend order by autoid").Cast(Of DataRow).Select(Function(r) CDec(r("moneys"))))
+        Assert.Equal({"5000 2000", "1000 400"}, Fresh.Rows("select * from lend order by autoid").Cast(Of DataRow).Select(Function(r) r("moneys") & " " & r("paiedmoneys")))
         Ui.Pump(1500)
         Assert.Equal("1100", main.total.Text)
         Ui.Pick(f.lvw1, 1)

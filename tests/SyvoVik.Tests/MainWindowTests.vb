@@ -37,12 +37,12 @@ Public Class MainWindowTests
 
     <Fact> Public Sub MonthWithoutPlanOffersTheAssignment()
         Fresh.Db.RunInsertOrDelete("insert into inout_item values('O01','餐饮','','支出','')")
-        Fresh.Db.RunInsertOrDelete("insert into inoutcharge values(" & Format(Today, "yyyyMM") & ",300,'餐饮','支出')")
+        Fresh.Db.RunInsertOrDelete("insert into inoutcharge values(" & Format(Today, "yyyyMM") & ",299.6,'餐饮','支出')")
         Dim main As MainForm = Fresh.MainWindow()
         Dim texts = MsgBoxes.Answer(Sub() main.outmonth.SelectedIndex = 0, MsgBoxResult.No)
         Assert.Equal({"您还没有为该月指定支出计划，马上指定请按 [是]，其它请按 [否]!"}, texts)
-        Assert.Equal({"餐饮:", "0", "300"}, {main.outname1.Text, main.outplan1.Text, main.outreal1.Text})
-        Assert.Equal("该月总支出：300 元, 多支出：300 元", main.outstatus.Text)
+        Assert.Equal({"餐饮:", "0", "299.6"}, {main.outname1.Text, main.outplan1.Text, main.outreal1.Text})
+        Assert.Equal("该月总支出：299.6 元, 多支出：299.6 元", main.outstatus.Text)
     End Sub
 
     <Fact> Public Sub ChangeFromAnotherWindowRefreshesTotals()

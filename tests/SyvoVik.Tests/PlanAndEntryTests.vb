@@ -61,6 +61,40 @@ Public Class PlanAndEntryTests
         Assert.True(f.IsDisposed)
     End Sub
 
+    <Fact> Public Sub PlanNumbersPastNinetyNineKeepCentsAndSurviveAFailedSave()
+        Fresh.Db.RunInsertOrDelete("insert into planmain values('IP99','九九',0,'','in',0),('IP100','一百',1,'','in',0)")
+        Fresh.Db.RunInsertOrDelete("insert into plandetails values('IP100','I01','工资',1,'')")
+        ' A memo column of ten characters, as Jet's text columns have a size.
+        Fresh.Db.RunInsertOrDelete("create trigger memo10 before insert on plandetails when length(new.memo)>10 begin select raise(abort,'memo too long'); end")
+        main.MenuInPlan.PerformClick()
+        Dim f As FrmInOutPlan = Fresh.Opened(Of FrmInOutPlan)(main)
+        Within(Of FrmInOutPlan_Details).Run(Sub() Press(f.tb1, "新方案"),
+            Sub(d)
+                Assert.Equal("IP101", d.txtbh.Text)
+                d.txtname.Text = "大"
+                d.cmbitem.SelectedIndex = 0
+                d.txtvalue.Text = "1234567.89"
+                d.cmdadd.PerformClick()
+                d.cmbitem.SelectedIndex = 1
+                d.txtvalue.Text = "0.01"
+                d.cmdadd.PerformClick()
+                Assert.Equal("1234567.90", d.lbltotal.Text)
+                MsgBoxes.Answer(Sub() d.cmdsave.PerformClick())
+            End Sub)
+        Assert.Equal(1234567.9D, Fresh.Rows("select * from planmain where bh='IP101'")(0)("totalmoney"))
+        Ui.Pick(f.lvw1, f.lvw1.Items.Cast(Of ListViewItem).ToList().FindIndex(Function(i) i.Text = "IP100"))
+        Within(Of FrmInOutPlan_Details).Run(Sub() Press(f.tb1, "修改"),
+            Sub(d)
+                d.cmbitem.SelectedIndex = 1
+                d.txtvalue.Text = "5"
+                d.txtmemo2.Text = "eleven char"
+                d.cmdadd.PerformClick()
+                Assert.Equal({"Abort due to constraint violation" & vbCrLf & "memo too long"}, MsgBoxes.Answer(Sub() d.cmdsave.PerformClick()))
+            End Sub)
+        Assert.Equal("一百", Fresh.Rows("select * from planmain where bh='IP100'")(0)("mc"))
+        Assert.Equal(1, Fresh.Rows("select * from plandetails where bh='IP100'").Count)
+    End Sub
+
     <Fact> Public Sub AssignmentReplacesTheMonthsPlan()
         Fresh.Db.RunInsertOrDelete("insert into planmain values('OP01','一',100,'','out',0),('OP02','二',200,'','out',0)")
         Fresh.Db.RunInsertOrDelete("insert into plandetails values('OP01','O01','餐饮',100,''),('OP02','O01','餐饮',200,'')")
@@ -127,6 +161,17 @@ Public Class PlanAndEntryTests
         Assert.Equal(0D, Fresh.Rows("select * from cashcharge")(0)("moneys"))
         Assert.Equal(1000D, Fresh.Rows("select * from bankinfo")(0)("charge"))
         Assert.Equal(0D, Fresh.Rows("select * from inoutcharge")(0)("moneys"))
+    End Sub
+
+    <Fact> Public Sub EntryKeepsAnOperatorNameWithAQuote()
+        Fresh.Db.RunInsertOrDelete("insert into users values('O''Brien','',0)")
+        main.Dispose()
+        Dim other As MainForm = Fresh.MainWindow("O'Brien")
+        other.MenuAddIn.PerformClick()
+        Dim f As FrmInOutLog = Fresh.Opened(Of FrmInOutLog)(other)
+        f.txtmoney.Text = "12"
+        Assert.Empty(MsgBoxes.Answer(Sub() f.cmdok.PerformClick()))
+        Assert.Equal("O'Brien", Fresh.Rows("select * from inout_log").Cast(Of DataRow).Single()("operator"))
     End Sub
 
     <Fact> Public Sub ExpenseLowersCash()

@@ -150,6 +150,18 @@ Public Class SystemTests
         Assert.Equal(Not before, reg.Read(Registry_Operator.KeyType.LocalMachine, "software\\microsoft\\windows\\currentversion\\run", "家庭财务小管家") <> "")
         main.MenuAutoStart.PerformClick()
         Assert.Equal(before, reg.Read(Registry_Operator.KeyType.LocalMachine, "software\\microsoft\\windows\\currentversion\\run", "家庭财务小管家") <> "")
+        ' A value kept as a number is read as its digits and can be switched off.
+        Dim run As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("software\\microsoft\\windows\\currentversion\\run")
+        run.SetValue("家庭财务小管家", 1)
+        Try
+            Assert.Equal("1", reg.Read(Registry_Operator.KeyType.LocalMachine, "software\\microsoft\\windows\\currentversion\\run", "家庭财务小管家"))
+            main.MenuAutoStart.Checked = True
+            main.MenuAutoStart.PerformClick()
+            Assert.Null(reg.Read(Registry_Operator.KeyType.LocalMachine, "software\\microsoft\\windows\\currentversion\\run", "家庭财务小管家"))
+        Finally
+            run.DeleteValue("家庭财务小管家", False)
+        End Try
+        If before Then main.MenuAutoStart.PerformClick()
     End Sub
 
     <Fact> Public Sub ResetKeepsUsersAndCategories()
@@ -169,7 +181,7 @@ Public Class SystemTests
         Dim old As String = IO.Path.Combine(IO.Path.GetTempPath(), "old account.mdb")
         IO.File.Delete(old)
         Fresh.Script(old, IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "account.sql")) &
-            "update cashcharge set moneys=50; insert into users values('ann','x',1);" &
+            "update cashcharge set moneys=50; insert into users values('ann','x',NULL);" &
             "insert into InOut_Item values('I01','工资','','收入','');" &
             "insert into InOut_Log (dates,itemname,moneys,logtype,memos) values('2026-01-02','工资',10,'收入','m');" &
             "insert into Syslog values('2026-01-02','10:00:00','ann','t');" &
