@@ -124,9 +124,7 @@ Partial Public Class FrmBankInOut
     End Sub
 
     Private Sub MenuDEL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuDEL.Click
-        ' The form shares the list's menu, so its Del shortcut also comes while a text box has the
-        ' focus; an entry is deleted only while the list has it.
-        If lvw1.SelectedItems.Count = 0 OrElse Not lvw1.Focused Then Exit Sub
+        If lvw1.SelectedItems.Count = 0 Then Exit Sub
         Dim dr As DataRow
         ' Row lookup by list position relies on ShowText adding items in DT30day row order;
         ' sorting lvw1 would remove and reverse the wrong entry.
@@ -147,6 +145,15 @@ Partial Public Class FrmBankInOut
         ShowText()
         MainForm.ISchange = True
     End Sub
+
+    ''' <summary>
+    ''' The form shares the list's menu, whose Del shortcut deletes the selected entry. Del typed
+    ''' anywhere but in the list is left to that control, so it edits text and deletes no entry.
+    ''' </summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        If keyData = Keys.Delete AndAlso Not lvw1.Focused Then Return False
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
 
     ''' <summary>
     ''' Doubles single quotes so the value fits inside a quoted SQL literal; Nothing becomes an

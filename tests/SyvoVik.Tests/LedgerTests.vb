@@ -33,11 +33,10 @@ Public Class LedgerTests
         main.MenuBankIn.PerformClick()
         f = Fresh.Opened(Of FrmBankInOut)(main)
         Ui.Pick(f.lvw1, 0)
-        ' Del typed in the memo box reaches the form's menu too, and deletes nothing there.
+        ' Del typed in the memo box is left to the box and deletes no entry.
         f.txtmemo.Focus()
         f.txtmemo.PreProcessMessage(Message.Create(f.txtmemo.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero))
         Assert.Equal({20D, 1080D}, {Cash(), Bank("001")})
-        f.lvw1.Focus()
         f.MenuDEL.PerformClick()
         Assert.Equal({100D, 1000D}, {Cash(), Bank("001")})
     End Sub
@@ -56,7 +55,6 @@ Public Class LedgerTests
         main.MenuBankOut.PerformClick()
         f = Fresh.Opened(Of FrmBankInOut)(main)
         Ui.Pick(f.lvw1, 0)
-        f.lvw1.Focus()
         f.MenuDEL.PerformClick()
         Assert.Equal({100D, 1000D}, {Cash(), Bank("001")})
     End Sub
