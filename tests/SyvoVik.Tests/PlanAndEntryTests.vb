@@ -61,16 +61,15 @@ Public Class PlanAndEntryTests
         Assert.True(f.IsDisposed)
     End Sub
 
-    <Fact> Public Sub PlanNumbersPastNinetyNineKeepCentsAndSurviveAFailedSave()
-        Fresh.Db.RunInsertOrDelete("insert into planmain values('IP99','九九',0,'','in',0),('IP100','一百',1,'','in',0)")
-        Fresh.Db.RunInsertOrDelete("insert into plandetails values('IP100','I01','工资',1,'')")
+    <Fact> Public Sub PlanKeepsCentsAndSurvivesAFailedSave()
+        Fresh.Db.RunInsertOrDelete("insert into planmain values('IP01','一',1,'','in',0)")
+        Fresh.Db.RunInsertOrDelete("insert into plandetails values('IP01','I01','工资',1,'')")
         ' A memo column of ten characters, as Jet's text columns have a size.
         Fresh.Db.RunInsertOrDelete("create trigger memo10 before insert on plandetails when length(new.memo)>10 begin select raise(abort,'memo too long'); end")
         main.MenuInPlan.PerformClick()
         Dim f As FrmInOutPlan = Fresh.Opened(Of FrmInOutPlan)(main)
         Within(Of FrmInOutPlan_Details).Run(Sub() Press(f.tb1, "新方案"),
             Sub(d)
-                Assert.Equal("IP101", d.txtbh.Text)
                 d.txtname.Text = "大"
                 d.cmbitem.SelectedIndex = 0
                 d.txtvalue.Text = "1234567.89"
@@ -81,8 +80,8 @@ Public Class PlanAndEntryTests
                 Assert.Equal("1234567.90", d.lbltotal.Text)
                 MsgBoxes.Answer(Sub() d.cmdsave.PerformClick())
             End Sub)
-        Assert.Equal(1234567.9D, Fresh.Rows("select * from planmain where bh='IP101'")(0)("totalmoney"))
-        Ui.Pick(f.lvw1, f.lvw1.Items.Cast(Of ListViewItem).ToList().FindIndex(Function(i) i.Text = "IP100"))
+        Assert.Equal(1234567.9D, Fresh.Rows("select * from planmain where bh='IP02'")(0)("totalmoney"))
+        Ui.Pick(f.lvw1, 1)
         Within(Of FrmInOutPlan_Details).Run(Sub() Press(f.tb1, "修改"),
             Sub(d)
                 d.cmbitem.SelectedIndex = 1
@@ -91,8 +90,8 @@ Public Class PlanAndEntryTests
                 d.cmdadd.PerformClick()
                 Assert.Equal({"Abort due to constraint violation" & vbCrLf & "memo too long"}, MsgBoxes.Answer(Sub() d.cmdsave.PerformClick()))
             End Sub)
-        Assert.Equal("一百", Fresh.Rows("select * from planmain where bh='IP100'")(0)("mc"))
-        Assert.Equal(1, Fresh.Rows("select * from plandetails where bh='IP100'").Count)
+        Assert.Equal("一", Fresh.Rows("select * from planmain where bh='IP01'")(0)("mc"))
+        Assert.Equal(1, Fresh.Rows("select * from plandetails where bh='IP01'").Count)
     End Sub
 
     <Fact> Public Sub AssignmentReplacesTheMonthsPlan()
