@@ -133,6 +133,7 @@ Partial Public Class MainForm
         End If
 
     End Sub
+    '支出
     Friend Sub ShowOut()
         '清除 支出相关的控件
         Me.CleanOutShow()
