@@ -81,13 +81,13 @@ Partial Public Class FrmBankInOut
 
     Private Sub cmdok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdok.Click
         If cmbbank.SelectedItem Is Nothing Then
-            MsgBox("请先选择一个银行帐户！", 48)
+            MsgBox("请先选择一个银行帐户！", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
         ' Val returns 0 for empty or non-numeric text, so both are rejected here, as is a
         ' negative amount, which would move the money the other way past the balance checks.
         If Val(txtmoney.Text) <= 0 Then
-            MsgBox("请输入要操作的金额！", 48)
+            MsgBox("请输入要操作的金额！", MsgBoxStyle.Exclamation)
             txtmoney.Focus()
             txtmoney.SelectAll()
             Exit Sub
@@ -96,7 +96,7 @@ Partial Public Class FrmBankInOut
             ' A deposit moves cash into the bank, so the first cashcharge row must cover the
             ' amount.
             If mdb.RunSelect("select * from cashcharge", "dttmp").Rows(0)("moneys") < Val(txtmoney.Text) Then
-                MsgBox("您的现金余额小于存款金额，该操作无法完成！", 48)
+                MsgBox("您的现金余额小于存款金额，该操作无法完成！", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
             ' Balances change only after the log row is written, so every balance change has a log
@@ -110,7 +110,7 @@ Partial Public Class FrmBankInOut
             ' A withdrawal moves money out of the chosen account, so that account's charge must
             ' cover it.
             If mdb.RunSelect("select * from bankinfo where account='" & SqlText(cmbbank.SelectedItem) & "'", "dttmp").Rows(0)("charge") < Val(txtmoney.Text) Then
-                MsgBox("该帐户的余额小于取款金额，该操作无法完成！", 48)
+                MsgBox("该帐户的余额小于取款金额，该操作无法完成！", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
             If mdb.RunInsertOrDelete("insert into bankinout_log (dates,operator,account,types,moneys,memos) values('" & SqlText(dtdate.Text) & "','" & SqlText(txtname.Text.Trim) & "','" & SqlText(cmbbank.SelectedItem) & "','取款'," & Val(txtmoney.Text) & _

@@ -75,8 +75,7 @@ Public Class FrmDBMove
             ' string. Data Source takes the untrimmed box text, while the existence check above
             ' uses the trimmed text.
             mdbold = New DB_Access("Provider=Microsoft.Jet.OLEDB.4.0;User ID=Admin;Jet OLEDB:Database Password='<db-password>';Data Source=" & txtpath.Text)
-            ' 6 is the Yes result of a Yes/No message box.
-            If MsgBox("迁移操作无法回退，您确定要开始迁移吗？", MsgBoxStyle.Question + vbYesNo) = 6 Then
+            If MsgBox("迁移操作无法回退，您确定要开始迁移吗？", MsgBoxStyle.Question + vbYesNo) = MsgBoxResult.Yes Then
                 Try
                     ' Nothing below runs in a transaction. If an exception occurs, tables already
                     ' handled stay replaced and the current table keeps only the rows inserted

@@ -21,7 +21,7 @@ Public Class FrmExcelInPort
         If System.IO.File.Exists(sExcelTemplateFile) = True Then
             System.Diagnostics.Process.Start(sExcelTemplateFile)
         Else
-            MsgBox("Excel范本文件不存在！", 48)
+            MsgBox("Excel范本文件不存在！", MsgBoxStyle.Exclamation)
         End If
     End Sub
 
@@ -45,21 +45,20 @@ Public Class FrmExcelInPort
                         halfcount = halfcount + 1
                         IsRightDateTime = IsDate(myorow("dates"))
                         If Not IsRightDateTime Then
-                            MsgBox("[ " & myorow("dates") & " ] 不是正确的日期，请修改后再试！", 48)
+                            MsgBox("[ " & myorow("dates") & " ] 不是正确的日期，请修改后再试！", MsgBoxStyle.Exclamation)
                             sta1.Panels(0).Text = "导入中止..."
                             Exit Sub
                         End If
                         DVitem.Sort = "names"
                         DVitem.RowFilter = "names='" & SqlStr(myorow("itemname")) & "' and belongtype='" & SqlStr(myorow("logtype")) & "'"
                         If DVitem.Count = 0 Then
-                            MsgBox("[ " & myorow("itemname") & " ] 在系统收支项目列表中不存在，请修改后再试！", 48)
+                            MsgBox("[ " & myorow("itemname") & " ] 在系统收支项目列表中不存在，请修改后再试！", MsgBoxStyle.Exclamation)
                             sta1.Panels(0).Text = "导入中止..."
                             Exit Sub
                         End If
                         sta1.Panels(0).Text = "正在模拟导入第 " & CStr(halfcount) & " 条记录！"
                     Next
-                    ' 36 asks Yes/No with a question icon.
-                    If MsgBox("模拟导入成功，是否真实导入？", 36) = MsgBoxResult.Yes Then
+                    If MsgBox("模拟导入成功，是否真实导入？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                         sta1.Panels(0).Text = "开始真实导入..."
                         Dim allcount As Int16
                         Dim repeatcount As Int16

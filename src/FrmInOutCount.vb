@@ -117,7 +117,7 @@ Public Class FrmInOutCount
             ' The prompt text in the combo box is not an item, so SelectedIndex stays -1 until a
             ' month is picked.
             If Me.cmbmonth.SelectedIndex = -1 Then
-                MsgBox("请先选择要统计的月份！", 48)
+                MsgBox("请先选择要统计的月份！", MsgBoxStyle.Exclamation)
                 Me.cmbmonth.Focus()
                 Exit Sub
             Else

@@ -117,14 +117,14 @@ Partial Public Class FrmInOutLog
         ' Val reads the leading number and ignores the rest, so "12.5abc" gives 12.5 and text with
         ' no leading number gives 0, which is rejected here.
         If Val(txtmoney.Text) = 0 Then
-            MsgBox("请输入收支项目的金额！", 48)
+            MsgBox("请输入收支项目的金额！", MsgBoxStyle.Exclamation)
             txtmoney.Focus()
             txtmoney.SelectAll()
             Exit Sub
         End If
         If Me.Rbank.Checked = True Then
             If cmbbank.SelectedItem Is Nothing Then
-                MsgBox("请选择银行帐号！", 48)
+                MsgBox("请选择银行帐号！", MsgBoxStyle.Exclamation)
                 cmbbank.Focus()
                 Exit Sub
             End If
