@@ -52,7 +52,7 @@ Public Class FrmDBMove
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdborrow.Click
+    Private Sub cmdborrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdborrow.Click
         If Me.OFD.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' The dialog suggests account.mdb and shows only .mdb files.
             txtpath.Text = Me.OFD.FileName

@@ -56,7 +56,7 @@ Public Class FrmLendDetails
         End Select
     End Sub
 
-    Private Sub txtinman_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtoutman.GotFocus, txtmoney.GotFocus, txtmemo.GotFocus
+    Private Sub txtoutman_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtoutman.GotFocus, txtmoney.GotFocus, txtmemo.GotFocus
         CType(sender, TextBox).SelectAll()
     End Sub
 

@@ -7,7 +7,7 @@ Public Class FrmRe_Backup
         InitializeComponent()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdbackup.Click
+    Private Sub cmdbackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdbackup.Click
         Try
             Dim path As String
             Dim targetpath As String

@@ -425,7 +425,7 @@ Partial Public Class MainForm
         A.ShowDialog()
     End Sub
 
-    Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mregiste.Click
+    Private Sub Mregiste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mregiste.Click
         Dim A As New FrmRegiste
         A.ShowDialog()
         A.Dispose()
@@ -516,7 +516,7 @@ Partial Public Class MainForm
         Stext.Show()
     End Sub
 
-    Private Sub MenuItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mpceggs.Click
+    Private Sub Mpceggs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mpceggs.Click
         System.Diagnostics.Process.Start("IEXPLORE.EXE", "http://www.pceggs.cn/1000000/")
     End Sub
 
