@@ -31,7 +31,7 @@ Public Class FrmExcelInPort
         Try
             ' Int16 counters hold at most 32767; one more row raises an overflow that the handler
             ' shows as a message.
-            Dim halfcount As Int16
+            Dim trialcount As Int16
             If OpenXlsfiles(DTmain) Then
                 sta1.Panels(0).Text = "打开Excel文件成功！"
                 sta1.Panels(0).Text = "开始进行模拟导入..."
@@ -42,7 +42,7 @@ Public Class FrmExcelInPort
                     ' date or whose item does not exist under its entry type.
                     For Each myorow In DTmain.Rows '模拟导入
 
-                        halfcount = halfcount + 1
+                        trialcount = trialcount + 1
                         IsRightDateTime = IsDate(myorow("dates"))
                         If Not IsRightDateTime Then
                             MsgBox("[ " & myorow("dates") & " ] 不是正确的日期，请修改后再试！", MsgBoxStyle.Exclamation)
@@ -56,7 +56,7 @@ Public Class FrmExcelInPort
                             sta1.Panels(0).Text = "导入中止..."
                             Exit Sub
                         End If
-                        sta1.Panels(0).Text = "正在模拟导入第 " & CStr(halfcount) & " 条记录！"
+                        sta1.Panels(0).Text = "正在模拟导入第 " & CStr(trialcount) & " 条记录！"
                     Next
                     If MsgBox("模拟导入成功，是否真实导入？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                         sta1.Panels(0).Text = "开始真实导入..."

@@ -52,11 +52,11 @@ Public Class FrmFundInOut
         ElseIf Opentype = "out" Then
             Me.Text = "证券卖出"
         End If
-        Getdate()
+        GetDatas()
         ShowText()
     End Sub
 
-    Friend Sub Getdate()
+    Friend Sub GetDatas()
         If Opentype = "in" Then
             DTmain.Clear()
             ' Lists trades dated from three days before the form date onward, e.g. a form date of
@@ -163,7 +163,7 @@ Public Class FrmFundInOut
         End If
 
         ' Reloading keeps the list and DTmain in the same order for later deletes.
-        Getdate()
+        GetDatas()
         ShowText()
         MainForm.ISchange = True
     End Sub
@@ -247,7 +247,7 @@ Public Class FrmFundInOut
                     mdb.RunInsertOrDelete("insert into fundlog values(?,?,?,?,?,?,?,?,?,?)", tmpdr.ItemArray)
                 Next
 
-                Getdate()
+                GetDatas()
                 ShowText()
                 MainForm.ISchange = True
             End If

@@ -23,7 +23,7 @@ Public Class FrmFundInfo
 #Region "windows控件"
     Private Sub FrmFundInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         dtdate.Value = Today '初始化日期控件的日期为当前系统日期
-        Getdate()
+        GetDatas()
         ShowText()
     End Sub
 
@@ -33,7 +33,7 @@ Public Class FrmFundInfo
     ''' <summary>
     ''' DTmain is replaced by a new table; ShowText must run afterwards to show it.
     ''' </summary>
-    Friend Sub Getdate()
+    Friend Sub GetDatas()
         DTmain.Clear()
         DTmain = mdb.RunSelect("select * from fundinfo", "dttmp")
     End Sub
@@ -108,7 +108,7 @@ Public Class FrmFundInfo
             End If
             ' This tells the main window to refresh before this list reloads.
             MainForm.ISchange = True
-            Getdate()
+            GetDatas()
             ShowText()
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -121,7 +121,7 @@ Public Class FrmFundInfo
             If MsgBox("您真的要删除当前选中的证券资料吗？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 mdb.RunInsertOrDelete("delete from fundinfo where dm='" & lvw1.SelectedItems(0).Text.Trim.Replace("'", "''") & "'")
                 MainForm.ISchange = True
-                Getdate()
+                GetDatas()
                 ShowText()
             Else
                 Exit Sub
@@ -188,7 +188,7 @@ Public Class FrmFundInfo
             ' The panel closes and the list reloads even when the user answers No.
             pan1.Visible = False
             MainForm.ISchange = True
-            Getdate()
+            GetDatas()
             ShowText()
         ElseIf e.KeyCode = Keys.Escape Then
             pan1.Visible = False

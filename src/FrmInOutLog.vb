@@ -16,7 +16,7 @@ Partial Public Class FrmInOutLog
 #Region "全局变量的定义"
     Private mdb As New DB_Access
     Private Opentype As String  '此窗口打开的方式
-    Private DT3days As New DataTable
+    Private DT30days As New DataTable
 #End Region
 
 #Region "取得收入支出项目，并生成combobox选择项，将操作员名和登记日期赋初值"
@@ -61,13 +61,13 @@ Partial Public Class FrmInOutLog
 
 #Region "获取近30日的收支记录"
     Friend Sub GetDatas()
-        DT3days.Clear()
+        DT30days.Clear()
         If Opentype = "in" Then
             ' The 30-day window counts back from the date in the date box, and only entries of
             ' this window's type are listed.
-            DT3days = mdb.RunSelect("select * from inout_log where logtype='收入' and dates>='" + Format(CDate(dtdate.Value).AddDays(-30), "yyyy-MM-dd") + "' order by dates desc", "dttmp")
+            DT30days = mdb.RunSelect("select * from inout_log where logtype='收入' and dates>='" + Format(CDate(dtdate.Value).AddDays(-30), "yyyy-MM-dd") + "' order by dates desc", "dttmp")
         ElseIf Opentype = "out" Then
-            DT3days = mdb.RunSelect("select * from inout_log where logtype='支出' and dates>='" + Format(CDate(dtdate.Value).AddDays(-30), "yyyy-MM-dd") + "' order by dates desc", "dttmp")
+            DT30days = mdb.RunSelect("select * from inout_log where logtype='支出' and dates>='" + Format(CDate(dtdate.Value).AddDays(-30), "yyyy-MM-dd") + "' order by dates desc", "dttmp")
         End If
     End Sub
 #End Region
@@ -76,9 +76,9 @@ Partial Public Class FrmInOutLog
     Friend Sub ShowText()
         Try
             lvw1.Items.Clear()
-            If DT3days.Rows.Count > 0 Then '有近30天的记录时显示出来
+            If DT30days.Rows.Count > 0 Then '有近30天的记录时显示出来
                 Dim dr As DataRow
-                For Each dr In DT3days.Rows
+                For Each dr In DT30days.Rows
                     Dim lvwitem As New ListViewItem
                     lvwitem.Text = dr("dates")
                     lvwitem.SubItems.Add(dr("operator"))
@@ -88,7 +88,7 @@ Partial Public Class FrmInOutLog
                     lvwitem.SubItems.Add(dr("memos"))
                     lvw1.Items.Add(lvwitem)
                 Next dr
-                sta1.Panels(0).Text = "近30日共有收支记录项： " & DT3days.Rows.Count
+                sta1.Panels(0).Text = "近30日共有收支记录项： " & DT30days.Rows.Count
             Else
                 sta1.Panels(0).Text = "近30日没有任何收支记录！"
             End If
@@ -208,9 +208,9 @@ Partial Public Class FrmInOutLog
     Private Sub MenuDEL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuDEL.Click
         If lvw1.SelectedItems.Count > 0 Then
             Dim dr As DataRow
-            ' The list view is filled in DT3days row order, so the selected item's index is also
+            ' The list view is filled in DT30days row order, so the selected item's index is also
             ' its row index; sorting the list would pick the wrong row.
-            dr = DT3days.Rows(lvw1.SelectedItems(0).Index)
+            dr = DT30days.Rows(lvw1.SelectedItems(0).Index)
             ' The entry row is deleted first; if no row was removed, the balances are left as they
             ' are, so the same entry is never reversed twice.
             Dim li As Integer = mdb.RunInsertOrDelete("delete from inout_log where autoid=" & dr("autoid"))
@@ -241,7 +241,7 @@ Partial Public Class FrmInOutLog
             End If
 
             MainForm.ISchange = True
-            ' The list is reloaded after a delete so that list indexes line up with DT3days rows
+            ' The list is reloaded after a delete so that list indexes line up with DT30days rows
             ' again.
             Call GetDatas()
             Call ShowText()

@@ -120,18 +120,18 @@ Public Class FrmInOut_Any
                 Mschart.ChartData = dd
             Else
                 lblcaption.Text = dtfrom.Text & " 到 " & dtto.Text & " " & cmbitem.SelectedItem & " " & cmbstyle.SelectedItem
-                ' The loop runs from 0 to dyear, so 4-1 to 4-10 gives dyear 9 and 10 daily points.
-                Dim dyear As Short = DateDiff(DateInterval.Day, CDate(dtfrom.Text), CDate(dtto.Value))
+                ' The loop runs from 0 to days, so 4-1 to 4-10 gives days 9 and 10 daily points.
+                Dim days As Short = DateDiff(DateInterval.Day, CDate(dtfrom.Text), CDate(dtto.Value))
                 ' The cap keeps at most 51 days, drawn from dtfrom onward, so later days in the
                 ' range are dropped.
-                If dyear > 50 Then
+                If days > 50 Then
                     MsgBox("您选择的日期跨度太大，系统将自动设定为默认值！", MsgBoxStyle.Information)
-                    dyear = 50
+                    days = 50
                 End If
-                Dim dd(dyear, 1)
+                Dim dd(days, 1)
                 If cmbitem.SelectedItem = "全部项目" Then
 
-                    For i As Short = 0 To dyear Step 1
+                    For i As Short = 0 To days Step 1
                         ' Dates are matched as text, so stored dates must use the yyyy-MM-dd form
                         ' to be counted.
                         Me.DVmain.RowFilter = "dates='" & Format(CDate(dtfrom.Value).AddDays(i), "yyyy-MM-dd") & "'"
@@ -147,7 +147,7 @@ Public Class FrmInOut_Any
 
                 Else
 
-                    For i As Short = 0 To dyear Step 1
+                    For i As Short = 0 To days Step 1
                         Me.DVmain.RowFilter = "dates='" & Format(CDate(dtfrom.Value).AddDays(i), "yyyy-MM-dd") & "' and itemname='" & cmbitem.SelectedItem & "'"
                         Dim sum As Decimal = 0
                         If Me.DVmain.Count > 0 Then

@@ -17,12 +17,12 @@ Public Class FrmLend
     Public Shared HasChange As Boolean
 
     Private Sub FrmLend_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Call Getdates(0)
+        Call GetDatas(0)
         Call ShowText()
     End Sub
 
     '显示数据
-    Friend Sub Getdates(ByVal _type As Short)
+    Friend Sub GetDatas(ByVal _type As Short)
         DTmain.Clear()
         If _type = 0 Then
             DTmain = Mdb.RunSelect("select * from lend where status=0", "dttmp")
@@ -70,10 +70,10 @@ Public Class FrmLend
             Case "借出"
                 Call LendOuts()
             Case "历史"
-                Call Getdates(1)
+                Call GetDatas(1)
                 Call ShowText()
             Case "刷新"
-                Call Getdates(0)
+                Call GetDatas(0)
                 Call ShowText()
             Case "退出"
                 Me.Close()
@@ -88,7 +88,7 @@ Public Class FrmLend
         frmobj.ShowDialog()
         Me.Show()
         If HasChange = True Then
-            Call Getdates(0)
+            Call GetDatas(0)
             Call ShowText()
         End If
     End Sub
@@ -99,7 +99,7 @@ Public Class FrmLend
         frmobj.ShowDialog()
         Me.Show()
         If HasChange = True Then
-            Call Getdates(0)
+            Call GetDatas(0)
             Call ShowText()
         End If
     End Sub
@@ -111,7 +111,7 @@ Public Class FrmLend
             frmobj.ShowDialog()
             Me.Show()
             If HasChange = True Then
-                Call Getdates(0)
+                Call GetDatas(0)
                 Call ShowText()
             End If
         End If
@@ -126,7 +126,7 @@ Public Class FrmLend
             ' less what has been repaid, is exactly 0.
             If DRow("moneys") - DRow("paiedmoneys") = 0 Then
                 Mdb.RunInsertOrDelete("update lend set status=1 where autoid=" & DTmain.Rows(lvw1.SelectedItems(0).Index)("autoid"))
-                Call Getdates(0)
+                Call GetDatas(0)
                 Call ShowText()
             Else
                 MsgBox("该笔借款记录还没有平帐，不能标记为已还清!", MsgBoxStyle.Information)
@@ -189,7 +189,7 @@ Public Class FrmLend
                     conn.Close()
                 End Try
                 '重新获取当前数据
-                Call Getdates(0)
+                Call GetDatas(0)
                 Call ShowText()
             End If
         End If

@@ -15,10 +15,10 @@ Public Class FrmBankChange
         End If
         dtdate.Value = Today
         txtname.Text = Start.CuserName
-        GetDates()
+        GetDatas()
         ShowText()
     End Sub
-    Friend Sub GetDates()
+    Friend Sub GetDatas()
         DTmain.Clear()
         DTmain = mdb.RunSelect("select * From bankchange", "dttmp")
     End Sub
@@ -85,7 +85,7 @@ Public Class FrmBankChange
         mdb.RunInsertOrDelete("insert into bankchange (dates,operator,outaccount,inaccount,moneys,memos) values('" & SqlText(dtdate.Text) & "','" & SqlText(txtname.Text) & "','" & SqlText(cmbbank.SelectedItem) & "','" & SqlText(cmbbank2.SelectedItem) & "'," & Val(txtmoney.Text) & ",'" & SqlText(txtmemo.Text.Trim) & "')")
         mdb.RunInsertOrDelete("update bankinfo set charge=charge+" & Val(txtmoney.Text) & " where account='" & SqlText(cmbbank2.SelectedItem) & "'")
         mdb.RunInsertOrDelete("update bankinfo set charge=charge-" & Val(txtmoney.Text) & " where account='" & SqlText(cmbbank.SelectedItem) & "'")
-        GetDates()
+        GetDatas()
         ShowText()
     End Sub
 
@@ -106,7 +106,7 @@ Public Class FrmBankChange
                 ' off the target account.
                 mdb.RunInsertOrDelete("update bankinfo set charge=charge+" & i("moneys") & " where account='" & SqlText(i("outaccount")) & "'")
                 mdb.RunInsertOrDelete("update bankinfo set charge=charge-" & i("moneys") & " where account='" & SqlText(i("inaccount")) & "'")
-                GetDates()
+                GetDatas()
                 ShowText()
             Catch ex As Exception
                 MsgBox(ex.Message)
