@@ -99,9 +99,7 @@ Public Class FrmBankInfo
         '删除帐户
         If Me.lvw1.SelectedItems.Count = 0 Then Exit Sub
 
-        Dim i As Integer
-        i = MsgBox("您真的要撤消当前选中的帐户吗？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question)
-        If i <> MsgBoxResult.Yes Then Exit Sub
+        If MsgBox("您真的要撤消当前选中的帐户吗？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Exit Sub
         ' Removes every row carrying the selected account, then reloads the list.
         mdb.RunInsertOrDelete("delete from bankinfo where account='" & SqlStr(Me.lvw1.SelectedItems(0).SubItems(1).Text.Trim) & "'")
 

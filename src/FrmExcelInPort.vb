@@ -56,7 +56,7 @@ Public Class FrmExcelInPort
                             sta1.Panels(0).Text = "导入中止..."
                             Exit Sub
                         End If
-                        sta1.Panels(0).Text = "正在模拟导入第 " & CStr(trialcount) & " 条记录！"
+                        sta1.Panels(0).Text = "正在模拟导入第 " & trialcount & " 条记录！"
                     Next
                     If MsgBox("模拟导入成功，是否真实导入？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                         sta1.Panels(0).Text = "开始真实导入..."
@@ -75,17 +75,17 @@ Public Class FrmExcelInPort
                             If mdb.RunSelect("select * from inout_log where dates='" & Format(CDate(myorow("dates")), "yyyy-MM-dd") & "' and operator='" & SqlStr(Start.CuserName) & "' and itemname='" & SqlStr(myorow("itemname")) & "' and moneys=" & Val(myorow("moneys")) & " and paytype='" & SqlStr(myorow("paytype")) & "' and logtype='" & SqlStr(myorow("logtype")) & "'", "dttmp").Rows.Count = 0 Then
                                 mdb.RunInsertOrDelete("insert into inout_log (dates,operator,itemname,moneys,paytype,logtype,memos) values('" & Format(CDate(myorow("dates")), "yyyy-MM-dd") & "','" & SqlStr(Start.CuserName) & "','" & SqlStr(myorow("itemname")) & "'," & Val(myorow("moneys")) & ",'" & SqlStr(myorow("paytype")) & "','" & SqlStr(myorow("logtype")) & "','" & SqlStr(IIf(IsDBNull(myorow("memo")) = True, "", myorow("memo"))) & "')") '导入记录
                                 If mdb.RunSelect("select * from inoutcharge where months=" & caiwu_date & " and items='" & SqlStr(myorow("itemname").trim) & "' and types='" & SqlStr(myorow("logtype").trim) & "'", "dttmp").Rows.Count > 0 Then '收支统计表
-                                    mdb.RunInsertOrDelete("update inoutcharge set moneys=moneys+" & CStr(Val(myorow("moneys"))) & " where months=" & caiwu_date & " and types='" & SqlStr(myorow("logtype").trim) & "' and items='" & SqlStr(myorow("itemname").trim) & "'")
+                                    mdb.RunInsertOrDelete("update inoutcharge set moneys=moneys+" & Val(myorow("moneys")) & " where months=" & caiwu_date & " and types='" & SqlStr(myorow("logtype").trim) & "' and items='" & SqlStr(myorow("itemname").trim) & "'")
                                 Else
                                     ' Values are positional: month, amount, item, entry type.
-                                    mdb.RunInsertOrDelete("insert into inoutcharge values(" & caiwu_date & "," & CStr(Val(myorow("moneys"))) & ",'" & SqlStr(myorow("itemname").trim) & "','" & SqlStr(myorow("logtype").trim) & "')")
+                                    mdb.RunInsertOrDelete("insert into inoutcharge values(" & caiwu_date & "," & Val(myorow("moneys")) & ",'" & SqlStr(myorow("itemname").trim) & "','" & SqlStr(myorow("logtype").trim) & "')")
                                 End If
                             Else
                                 repeatcount = repeatcount + 1
                             End If
-                            sta1.Panels(0).Text = "成功导入 " & CStr(allcount) & " 条记录..."
+                            sta1.Panels(0).Text = "成功导入 " & allcount & " 条记录..."
                         Next
-                        sta1.Panels(0).Text = "全部导入完成！  共成功处理 " & CStr(allcount) & " 条记录,其中重复记录： " & CStr(repeatcount) & " 条!"
+                        sta1.Panels(0).Text = "全部导入完成！  共成功处理 " & allcount & " 条记录,其中重复记录： " & repeatcount & " 条!"
                     End If
                 End If
             End If

@@ -61,11 +61,11 @@ Public Class FrmFundInOut
             DTmain.Clear()
             ' Lists trades dated from three days before the form date onward, e.g. a form date of
             ' the 18th lists rows from the 15th; the date is compared as a yyyy-MM-dd string.
-            DTmain = mdb.RunSelect("select * from fundlog where rq>='" & Format(CDate(dtdate.Value).AddDays(-3), "yyyy-MM-dd") & "' and czlx='买入'", "dttmp")
+            DTmain = mdb.RunSelect("select * from fundlog where rq>='" & Format(dtdate.Value.AddDays(-3), "yyyy-MM-dd") & "' and czlx='买入'", "dttmp")
 
         ElseIf Opentype = "out" Then
             DTmain.Clear()
-            DTmain = mdb.RunSelect("select * from fundlog where rq>='" & Format(CDate(dtdate.Value).AddDays(-3), "yyyy-MM-dd") & "' and czlx='卖出'", "dttmp")
+            DTmain = mdb.RunSelect("select * from fundlog where rq>='" & Format(dtdate.Value.AddDays(-3), "yyyy-MM-dd") & "' and czlx='卖出'", "dttmp")
         End If
     End Sub
     Friend Sub ShowText()

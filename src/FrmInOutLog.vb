@@ -65,9 +65,9 @@ Partial Public Class FrmInOutLog
         If Opentype = "in" Then
             ' The 30-day window counts back from the date in the date box, and only entries of
             ' this window's type are listed.
-            DT30days = mdb.RunSelect("select * from inout_log where logtype='收入' and dates>='" + Format(CDate(dtdate.Value).AddDays(-30), "yyyy-MM-dd") + "' order by dates desc", "dttmp")
+            DT30days = mdb.RunSelect("select * from inout_log where logtype='收入' and dates>='" + Format(dtdate.Value.AddDays(-30), "yyyy-MM-dd") + "' order by dates desc", "dttmp")
         ElseIf Opentype = "out" Then
-            DT30days = mdb.RunSelect("select * from inout_log where logtype='支出' and dates>='" + Format(CDate(dtdate.Value).AddDays(-30), "yyyy-MM-dd") + "' order by dates desc", "dttmp")
+            DT30days = mdb.RunSelect("select * from inout_log where logtype='支出' and dates>='" + Format(dtdate.Value.AddDays(-30), "yyyy-MM-dd") + "' order by dates desc", "dttmp")
         End If
     End Sub
 #End Region
@@ -131,7 +131,7 @@ Partial Public Class FrmInOutLog
         End If
         ' yyyyMM gives a six-digit year and month number, which is used unquoted as the months
         ' key.
-        Dim mstr As String = Format(CDate(Me.dtdate.Value), "yyyyMM")
+        Dim mstr As String = Format(Me.dtdate.Value, "yyyyMM")
         Dim paytype As String
         If Me.Rcash.Checked = True Then '现金
             paytype = "现金"

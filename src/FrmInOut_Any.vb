@@ -121,7 +121,7 @@ Public Class FrmInOut_Any
             Else
                 lblcaption.Text = dtfrom.Text & " 到 " & dtto.Text & " " & cmbitem.SelectedItem & " " & cmbstyle.SelectedItem
                 ' The loop runs from 0 to days, so 4-1 to 4-10 gives days 9 and 10 daily points.
-                Dim days As Short = DateDiff(DateInterval.Day, CDate(dtfrom.Text), CDate(dtto.Value))
+                Dim days As Short = DateDiff(DateInterval.Day, CDate(dtfrom.Text), dtto.Value)
                 ' The cap keeps at most 51 days, drawn from dtfrom onward, so later days in the
                 ' range are dropped.
                 If days > 50 Then
@@ -134,28 +134,28 @@ Public Class FrmInOut_Any
                     For i As Short = 0 To days Step 1
                         ' Dates are matched as text, so stored dates must use the yyyy-MM-dd form
                         ' to be counted.
-                        Me.DVmain.RowFilter = "dates='" & Format(CDate(dtfrom.Value).AddDays(i), "yyyy-MM-dd") & "'"
+                        Me.DVmain.RowFilter = "dates='" & Format(dtfrom.Value.AddDays(i), "yyyy-MM-dd") & "'"
                         Dim sum As Decimal = 0
                         If Me.DVmain.Count > 0 Then
                             For Each drtmp As DataRowView In DVmain
                                 sum += drtmp("moneys")
                             Next
                         End If
-                        dd(i, 0) = Format(CDate(dtfrom.Value).AddDays(i), "M/d")
+                        dd(i, 0) = Format(dtfrom.Value.AddDays(i), "M/d")
                         dd(i, 1) = sum
                     Next
 
                 Else
 
                     For i As Short = 0 To days Step 1
-                        Me.DVmain.RowFilter = "dates='" & Format(CDate(dtfrom.Value).AddDays(i), "yyyy-MM-dd") & "' and itemname='" & cmbitem.SelectedItem & "'"
+                        Me.DVmain.RowFilter = "dates='" & Format(dtfrom.Value.AddDays(i), "yyyy-MM-dd") & "' and itemname='" & cmbitem.SelectedItem & "'"
                         Dim sum As Decimal = 0
                         If Me.DVmain.Count > 0 Then
                             For Each drtmp As DataRowView In DVmain
                                 sum += drtmp("moneys")
                             Next
                         End If
-                        dd(i, 0) = Format(CDate(dtfrom.Value).AddDays(i), "M/d")
+                        dd(i, 0) = Format(dtfrom.Value.AddDays(i), "M/d")
                         dd(i, 1) = sum
                     Next
                 End If

@@ -15,10 +15,9 @@ Public Class FrmSyslog
     ''' </summary>
     Private Sub FrmSyslog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '删除过期记录
-        mdb.RunInsertOrDelete("delete from syslog where rq<'" & CStr(Format(Today.AddDays(-30), "yyyy-MM-dd")) & "'")
+        mdb.RunInsertOrDelete("delete from syslog where rq<'" & Format(Today.AddDays(-30), "yyyy-MM-dd") & "'")
         '用户名初始化
-        Dim dttm As New DataTable
-        dttm = mdb.RunSelect("select username from users", "dttmP")
+        Dim dttm As DataTable = mdb.RunSelect("select username from users", "dttmP")
         For Each dr As DataRow In dttm.Rows
             cmbuser.Items.Add(dr("username"))
         Next

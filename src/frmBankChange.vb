@@ -9,8 +9,8 @@ Public Class FrmBankChange
         DTarea = mdb.RunSelect("select * from bankinfo", "dttmp")
         If DTarea.Rows.Count > 0 Then
             For Each i In DTarea.Rows
-                cmbbank.Items.Add((i("account")))
-                cmbbank2.Items.Add((i("account")))
+                cmbbank.Items.Add(i("account"))
+                cmbbank2.Items.Add(i("account"))
             Next
         End If
         dtdate.Value = Today
