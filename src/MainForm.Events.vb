@@ -66,11 +66,11 @@ Partial Public Class MainForm
         Next
         GetAndShowTotal()   '计算剩余金额，并显示在主窗体上
         Dim regedit As New Registry_Operator()
-        Dim i1 As String
+        Dim autostart As String
         ' Auto-start shows as on whenever this value holds any non-empty text. The value name must
         ' match the one written and deleted in MenuAutoStart_Click.
-        i1 = regedit.Read(Registry_Operator.KeyType.LocalMachine, RunPath, "家庭财务小管家")
-        If i1 <> "" Then
+        autostart = regedit.Read(Registry_Operator.KeyType.LocalMachine, RunPath, "家庭财务小管家")
+        If autostart <> "" Then
             MenuAutoStart.Checked = True
         Else
             MenuAutoStart.Checked = False
@@ -211,9 +211,8 @@ Partial Public Class MainForm
             outmonth_SelectedIndexChanged(Nothing, Nothing) '需要重新汇总支出计划
             GetAndShowTotal()
             Tim1.Enabled = True
-            ' The refresh repeats on consecutive ticks until Itime passes 2. Itime starts at 0, so
-            ' the first change refreshes three times (1, 2, 3). After the reset to 1, later
-            ' changes refresh twice (2, 3).
+            ' The refresh repeats on consecutive ticks until Itime passes 2. Itime starts at 1 and
+            ' is reset to 1, so each change refreshes twice (2, 3).
             Itime = Itime + 1
             If Itime > 2 Then
                 ISchange = False

@@ -3,14 +3,14 @@ Public Class FrmBankChange
     Dim mdb As New DB_Access
     Dim DTmain As New DataTable
     Private Sub FrmBankChange_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim i As DataRow
+        Dim dr As DataRow
         Dim DTarea As DataTable
         ' Both combo boxes get the same accounts in the same order.
         DTarea = mdb.RunSelect("select * from bankinfo", "dttmp")
         If DTarea.Rows.Count > 0 Then
-            For Each i In DTarea.Rows
-                cmbbank.Items.Add(i("account"))
-                cmbbank2.Items.Add(i("account"))
+            For Each dr In DTarea.Rows
+                cmbbank.Items.Add(dr("account"))
+                cmbbank2.Items.Add(dr("account"))
             Next
         End If
         dtdate.Value = Today
@@ -23,20 +23,20 @@ Public Class FrmBankChange
         DTmain = mdb.RunSelect("select * From bankchange", "dttmp")
     End Sub
     Friend Sub ShowText()
-        Dim i As DataRow
-        Dim Lisi As ListViewItem
+        Dim dr As DataRow
+        Dim lvi As ListViewItem
         Try
             lvw1.Items.Clear()
             If DTmain.Rows.Count > 0 Then
-                For Each i In DTmain.Rows
-                    Lisi = New ListViewItem
-                    Lisi.Text = i("dates")
-                    Lisi.SubItems.Add(i("operator"))
-                    Lisi.SubItems.Add(i("outaccount"))
-                    Lisi.SubItems.Add(i("inaccount"))
-                    Lisi.SubItems.Add(i("moneys"))
-                    Lisi.SubItems.Add(i("memos"))
-                    lvw1.Items.Add(Lisi)
+                For Each dr In DTmain.Rows
+                    lvi = New ListViewItem
+                    lvi.Text = dr("dates")
+                    lvi.SubItems.Add(dr("operator"))
+                    lvi.SubItems.Add(dr("outaccount"))
+                    lvi.SubItems.Add(dr("inaccount"))
+                    lvi.SubItems.Add(dr("moneys"))
+                    lvi.SubItems.Add(dr("memos"))
+                    lvw1.Items.Add(lvi)
                 Next
                 sta1.Panels(0).Text = "共有银行转帐记录数： " & DTmain.Rows.Count
             Else
@@ -96,16 +96,16 @@ Public Class FrmBankChange
     Private Sub MenuDEL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuDEL.Click
         If lvw1.SelectedItems.Count > 0 Then
             Try
-                Dim i As DataRow
+                Dim dr As DataRow
                 ' The list shows DTmain rows in the same order, so the selected item's index is
                 ' also its row index; sorting or filtering the list would remove the wrong
                 ' transfer.
-                i = DTmain.Rows(lvw1.SelectedItems(0).Index)
-                mdb.RunInsertOrDelete("delete from bankchange where autoid=" & i("autoid"))
+                dr = DTmain.Rows(lvw1.SelectedItems(0).Index)
+                mdb.RunInsertOrDelete("delete from bankchange where autoid=" & dr("autoid"))
                 ' Undoes the insert step: the amount goes back to the source account and is taken
                 ' off the target account.
-                mdb.RunInsertOrDelete("update bankinfo set charge=charge+" & i("moneys") & " where account='" & SqlText(i("outaccount")) & "'")
-                mdb.RunInsertOrDelete("update bankinfo set charge=charge-" & i("moneys") & " where account='" & SqlText(i("inaccount")) & "'")
+                mdb.RunInsertOrDelete("update bankinfo set charge=charge+" & dr("moneys") & " where account='" & SqlText(dr("outaccount")) & "'")
+                mdb.RunInsertOrDelete("update bankinfo set charge=charge-" & dr("moneys") & " where account='" & SqlText(dr("inaccount")) & "'")
                 GetDatas()
                 ShowText()
             Catch ex As Exception
