@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 Partial Public Class FrmBankInOut
     Inherits System.Windows.Forms.Form
 

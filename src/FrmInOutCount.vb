@@ -1,5 +1,3 @@
-Imports syvovik.DB_Access
-Imports System.Data.SqlClient
 Public Class FrmInOutCount
     Inherits System.Windows.Forms.Form
     Dim mdb As New DB_Access

@@ -1,4 +1,3 @@
-Imports DateText
 Partial Public Class FrmInOutLog
     Inherits System.Windows.Forms.Form
 

@@ -1,7 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports System.Windows.Forms
-Imports System.Data
 Partial Public Class FrmPubPlan
 
 	Public Sub New()

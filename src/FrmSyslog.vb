@@ -1,4 +1,3 @@
-Imports System.Data
 Public Class FrmSyslog
     Private mdb As New DB_Access
     Private dtmain As New DataTable

@@ -1,5 +1,3 @@
-Imports System.ComponentModel
-Imports SyvoVik.Start
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
