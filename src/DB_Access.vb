@@ -18,7 +18,7 @@ Public Class DB_Access
 	End Sub
 
 	''' <summary>
-	''' open databaseg
+	''' open database
 	''' </summary>
 	''' <returns>connectionObject</returns>
 	Friend Function OpenDataBase() As OleDbConnection

@@ -18,10 +18,10 @@ Public Class FrmInOutItems
         ' Setting the index raises SelectedIndexChanged before any data is loaded; that handler
         ' exits while Dtmain has no rows.
         cmbtype.SelectedIndex = 0
-        Getdatas()
+        GetDatas()
         ShowText()
     End Sub
-    Friend Sub Getdatas()
+    Friend Sub GetDatas()
         Maxnumber = ""
         Dtmain.Clear()
         Dtmain = mdb.RunSelect("select * From Inout_item", "dttmp")
@@ -90,7 +90,7 @@ Public Class FrmInOutItems
         If lvw1.SelectedItems.Count = 0 Then Exit Sub
         If MsgBox("您真的要删除选中的项目吗？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
             mdb.RunInsertOrDelete("delete from inout_item where bh='" & lvw1.SelectedItems(0).Text.Trim.Replace("'", "''") & "'")
-            Getdatas()
+            GetDatas()
             ShowText()
         End If
     End Sub
@@ -110,12 +110,12 @@ Public Class FrmInOutItems
         ' Values are positional: code, name, current user, type, note, in the table's column
         ' order.
         mdb.RunInsertOrDelete("insert into inout_item values('" & txtdai.Text.Trim.Replace("'", "''") & "','" & txtname.Text.Trim.Replace("'", "''") & "','" & Replace(Start.CuserName, "'", "''") & "','" & cmbtype.SelectedItem & "','" & txtexplan.Text.Replace("'", "''") & "')")
-        Getdatas()
+        GetDatas()
         ShowText()
     End Sub
 
     Private Sub cmbtype_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbtype.SelectedIndexChanged
-        ' Dvmain is still Nothing before Getdatas runs; the empty table stops the handler from
+        ' Dvmain is still Nothing before GetDatas runs; the empty table stops the handler from
         ' touching it.
         If Dtmain.Rows.Count = 0 Then Exit Sub
         Maxnumber = ""

@@ -34,7 +34,7 @@ Public Class FrmInOutPlan_Details
         ' modify mode.
         GetDatas()
         Try
-            Dim dttmp As New DataTable
+            Dim dttmp As DataTable
             If PlanType = "in" Then
                 dttmp = mdb.RunSelect("select * from inout_item where belongtype='收入' order by bh", "dttmp")
                 Me.Text = "收入预算" & "   " & Pno
